@@ -343,6 +343,21 @@ Partial Public Class frmBig
         End If
     End Sub
 
+    ''' <summary>
+    ''' After a mode conversion, marks again the selection that tsColorButton_Click highlighted,
+    ''' now shown in Input as strHilight, and keeps its new start and length in hSS and hSL.
+    ''' </summary>
+    Private Sub MakeHilight(ByRef Input As Object, ByVal strHilight As String)
+        If String.IsNullOrEmpty(strHilight) Then Exit Sub
+        Dim iFound As Integer = InStr(Input.Text, strHilight) - 1
+        If iFound < 0 Then Exit Sub
+        hSS = iFound
+        hSL = strHilight.Length
+        Input.SelectionStart = hSS
+        Input.SelectionLength = hSL
+        Input.SelectionBackColor = hBC
+    End Sub
+
     Private Sub btnFormat_Click(sender As Object, e As EventArgs) Handles btnFormat.Click
         Dim D1 As New DialogHelp
         If D1.ShowDialog() = DialogResult.OK Then
@@ -482,8 +497,6 @@ Partial Public Class frmBig
 #Region "Intercact"
 
     Delegate Sub ChangeRVModeDG()
-
-    Delegate Sub SetTextCallback(ByVal Buffer() As Byte)
 #End Region
 
 #End Region

@@ -109,5 +109,9 @@ Partial Public Class frmMultiSection
     ''' doing so from a non-UI thread raises a cross-thread exception under the debugger.
     ''' </summary>
     Dim BtFThread As Thread
+    ''' <summary>
+    ''' One slot per section box, zeroed when Ctrl+V switches that box to pasting.
+    ''' </summary>
+    Dim CZero(68) As Integer
 
 End Class

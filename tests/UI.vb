@@ -1,0 +1,50 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Drives the program's forms from a test: pumps the message loop, answers a modal dialog when it
+''' shows, and reaches the forms' private members the way their own handlers do.
+''' </summary>
+Friend Module UI
+    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+
+    ''' <summary>Runs Application.DoEvents until done() is true or the time is up.</summary>
+    Function Pump(done As Func(Of Boolean), Optional seconds As Double = 5) As Boolean
+        Dim limit = DateTime.Now.AddSeconds(seconds)
+        Do
+            Application.DoEvents()
+            If done() Then Return True
+            Threading.Thread.Sleep(10)
+        Loop While DateTime.Now < limit
+        Return False
+    End Function
+
+    ''' <summary>When a visible form that fits shows (a modal dialog too), runs answer on it once.</summary>
+    Sub WhenShown(fits As Func(Of Form, Boolean), answer As Action(Of Form))
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms
+                                   If f.Visible AndAlso fits(f) Then
+                                       t.Stop()
+                                       answer(f)
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    Function Field(target As Object, name As String) As Object
+        Return target.GetType().GetField(name, Flags).GetValue(target)
+    End Function
+
+    Sub SetField(target As Object, name As String, value As Object)
+        target.GetType().GetField(name, Flags).SetValue(target, value)
+    End Sub
+
+    ''' <summary>Calls a private handler or helper of the form by name.</summary>
+    Function CallPrivate(target As Object, name As String, ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(name, Flags).Invoke(target, args)
+    End Function
+End Module
