@@ -35,8 +35,21 @@ Friend Module UI
         t.Start()
     End Sub
 
+    ''' <summary>Answers the next message box with its close box; the function gives its caption.</summary>
+    Function CloseMessageBox() As Func(Of String)
+        Dim caption As String = Nothing
+        WhenShown(Function(f) f.GetType().Name = "MessageBoxForm", Sub(f)
+                                                                     caption = f.Text
+                                                                     f.Close()
+                                                                 End Sub)
+        Return Function() caption
+    End Function
+
+    ''' <summary>A private field, or a private WithEvents control or port, of the form.</summary>
     Function Field(target As Object, name As String) As Object
-        Return target.GetType().GetField(name, Flags).GetValue(target)
+        Dim f = target.GetType().GetField(name, Flags)
+        If f IsNot Nothing Then Return f.GetValue(target)
+        Return target.GetType().GetProperty(name, Flags).GetValue(target)
     End Function
 
     Sub SetField(target As Object, name As String, value As Object)

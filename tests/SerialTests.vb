@@ -1,0 +1,100 @@
+''' <summary>
+''' Comm Open, Send, Receive and Close of both windows, over the serial stand-in: the program has
+''' COM1, the test is the device at the far end, COM2.
+''' </summary>
+Public Class SerialTests
+    Implements IDisposable
+
+    Private ReadOnly farEnd As New SerialPort("COM2") With {.ReadTimeout = 3000}
+
+    Sub New()
+        SerialStandIn.SerialWatcher.Start()
+        farEnd.Open()
+        farEnd.DiscardInBuffer()
+        RSettings.cmbComnSelectedIndex = 0
+        RSettings.cmbComnSelectedIndex2 = 0
+    End Sub
+
+    Sub Dispose() Implements IDisposable.Dispose
+        farEnd.Close()
+        For Each f As Form In New Collections.ArrayList(Application.OpenForms)
+            f.Close()
+        Next
+    End Sub
+
+    ''' <summary>Reads count bytes from the far end while the program's loop keeps running.</summary>
+    Private Function FarEndReads(count As Integer) As String
+        Pump(Function() farEnd.BytesToRead >= count)
+        Dim got(farEnd.BytesToRead - 1) As Byte
+        farEnd.Read(got, 0, got.Length)
+        Return BitConverter.ToString(got).Replace("-", " ")
+    End Function
+
+    <Fact>
+    Sub MainWindowOpensSendsReceivesAndCloses()
+        Dim main As New frmMultiSection
+        main.Show()
+        RSettings.cmbBaudSelectedIndex = 11
+        RSettings.cmbParitySelectedIndex = 1
+        RSettings.cmbDataBitsSeletedIndex = 1
+        RSettings.cmbStopBitsSelectedIndex = 2
+        RSettings.cmbHandShakingSelectedIndex = 1
+        main.btnOpen.PerformClick()
+        Assert.True(main.SerialPort1.IsOpen)
+        Assert.Equal("COM1", main.SerialPort1.PortName)
+        Assert.Equal(115200, main.SerialPort1.BaudRate)
+        Assert.Equal(Parity.Even, main.SerialPort1.Parity)
+        Assert.Equal(7, main.SerialPort1.DataBits)
+        Assert.Equal(StopBits.Two, main.SerialPort1.StopBits)
+        Assert.Equal(Handshake.RequestToSend, main.SerialPort1.Handshake)
+
+        main.Sec1Head.Text = "AA"
+        main.Sec1Context.Text = "01 02"
+        main.Sec1End.Text = "BB"
+        main.Sec2Head.Text = "CC"
+        main.Sec2Context.Text = "03"
+        main.txtMicroSec.Text = ""
+        main.btnSend.PerformClick()
+        Assert.Equal("AA 01 02 BB CC 03", FarEndReads(6))
+
+        farEnd.Write(New Byte() {&H41, &H42, &H43}, 0, 3)
+        Dim receive As frmDataReceive = Field(main, "frmReceive")
+        Assert.True(Pump(Function() receive.txtReceive.Text.Contains("41 42 43")), receive.txtReceive.Text)
+
+        main.btnClose.PerformClick()
+        Assert.False(main.SerialPort1.IsOpen)
+    End Sub
+
+    <Fact>
+    Sub OpenOfAMissingPortShowsTheErrorAndStaysClosed()
+        Dim main As New frmMultiSection
+        main.Show()
+        RSettings.cmbComnSelectedIndex = 7
+        Dim caption = CloseMessageBox()
+        main.btnOpen.PerformClick()
+        Assert.Equal("Error!", caption())
+        Assert.False(main.SerialPort1.IsOpen)
+    End Sub
+
+    <Fact>
+    Sub BigContextSendsItsBoxWithTheHeadAndShowsWhatComesBack()
+        Dim big As New frmBig
+        big.Show()
+        big.btnOpen.PerformClick()
+        Dim port As SerialPort = Field(big, "SerialPort1")
+        Assert.True(port.IsOpen)
+
+        big.rtxSend.Text = "01 02 03"
+        Heads.blnAddHead = True
+        Heads.strHead = "AA BB"
+        Try
+            big.btnSend.PerformClick()
+        Finally
+            Heads.blnAddHead = False
+        End Try
+        Assert.Equal("AA BB 01 02 03", FarEndReads(5))
+
+        farEnd.Write(New Byte() {&H31, &H32, &H33}, 0, 3)
+        Assert.True(Pump(Function() big.txtReceive.Text.Contains("31 32 33")), big.txtReceive.Text)
+    End Sub
+End Class
