@@ -197,7 +197,7 @@ Module privateModule
     Public Class HeadASettings
         Private bAutoLoad_H As Boolean
         Private bAddHead As Boolean
-        Private sHead As String
+        Private sHead As String = ""
         Property blnAutoLoad_H() As Boolean
             Get
                 Return bAutoLoad_H

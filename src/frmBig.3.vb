@@ -97,6 +97,7 @@ Partial Public Class frmBig
         ' OldMode runs from 0 to 5 in the order A, B, U, T, S, V. A, B and U disable the IME,
         ' while T, S and V leave it to the system. Any other stored character leaves the radio
         ' button, bData and OldMode as they were.
+        blnConvert = False
         Select Case RbSendMain
             Case "A"c
                 rbSend_A.Checked = True
@@ -129,6 +130,7 @@ Partial Public Class frmBig
                 rtxSend.ImeMode = Windows.Forms.ImeMode.NoControl
                 OldMode = 5
         End Select
+        blnConvert = True
 
         Select Case My.Settings.cRbReceivMain
             Case "A"c
@@ -490,6 +492,171 @@ Partial Public Class frmBig
             dataSum = dataSum And &HFF
             txtSenderSum.Text = Hex(dataSum).PadLeft(2, "0"c)
         End If
+    End Sub
+
+    Private Sub frmBig_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        If My.Settings.AutoLoadMain Then
+            LoadClick()
+        End If
+    End Sub
+
+    Private Sub frmBig_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If SerialPort1.IsOpen Then
+            SerialPort1.Close()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Each send button converts the send box to its mode, the letter that ends its name. Only the
+    ''' button being checked converts, not the one being cleared, and not while LoadClick restores
+    ''' a box that is already in its mode.
+    ''' </summary>
+    Private Sub rbSend_CheckedChanged(sender As Object, e As EventArgs) Handles rbSend_A.CheckedChanged, _
+            rbSend_B.CheckedChanged, rbSend_U.CheckedChanged, rbSend_T.CheckedChanged, rbSend_S.CheckedChanged, rbSend_V.CheckedChanged
+        If sender.Checked And blnConvert Then
+            HandleSendModeChange(Strings.Right(sender.Name, 1))
+        End If
+    End Sub
+
+    Private Sub cmbUniversal_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbUniversal.SelectedIndexChanged
+        If rbSend_V.Checked Then
+            HandleSendModeChange("V"c)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The receive buttons convert the receive box over bData_R in the same way.
+    ''' </summary>
+    Private Sub rbReceive_CheckedChanged(sender As Object, e As EventArgs) Handles rbReceive_A.CheckedChanged, _
+            rbReceive_B.CheckedChanged, rbReceive_U.CheckedChanged, rbReceive_T.CheckedChanged, rbReceive_S.CheckedChanged, rbReceive_V.CheckedChanged
+        If sender.Checked Then
+            ShowModeConvertor(txtReceive, Strings.Right(sender.Name, 1), bData_R, bData_VR, String_TR, String_SR, False, blnASCIIMemEstablish_R, OldMode_R)
+        End If
+    End Sub
+
+    Private Sub cmbUniversal_R_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbUniversal_R.SelectedIndexChanged
+        If rbReceive_V.Checked Then
+            ShowModeConvertor(txtReceive, "V"c, bData_R, bData_VR, String_TR, String_SR, False, blnASCIIMemEstablish_R, OldMode_R)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The binary and Unicode modes edit hex pairs, iLineCharNo characters a line, each with its
+    ''' own position, count, delete and insert state. ASCII mode keeps bData in step with the keys.
+    ''' </summary>
+    Private Sub rtxSend_KeyDown(sender As Object, e As KeyEventArgs) Handles rtxSend.KeyDown
+        If e.KeyCode = Keys.ControlKey Then blnCtrl = True
+        If rbSend_B.Checked Then
+            If blnCtrl And e.KeyCode = Keys.V Then
+                blnBUCtrlV = True
+            Else
+                HexDataChar_KeyDown(TextNowPosition, HexDataCharCount, deleteCount, blnInsertMode, rtxSend, e.KeyCode, e.KeyValue, iLineCharNo)
+            End If
+        ElseIf rbSend_U.Checked Then
+            If blnCtrl And e.KeyCode = Keys.V Then
+                blnBUCtrlV = True
+            Else
+                HexDataChar_KeyDown(TextNowPosition_U, HexDataCharCount_U, deleteCount_U, blnInsertMode_U, rtxSend, e.KeyCode, e.KeyValue, iLineCharNo)
+            End If
+        ElseIf rbSend_A.Checked Then
+            If blnCtrl And e.KeyCode = Keys.V Then
+                blnACtrlV = True
+            ElseIf e.KeyCode = Keys.Insert Then
+                blnASCIIInsert = Not blnASCIIInsert
+            End If
+        End If
+    End Sub
+
+    Private Sub rtxSend_KeyPress(sender As Object, e As KeyPressEventArgs) Handles rtxSend.KeyPress
+        If rbSend_B.Checked Then
+            HexDataChar_KeyPress(rtxSend, e, TextNowPosition, HexDataCharCount, blnHasNeedAppendSpace)
+        ElseIf rbSend_U.Checked Then
+            HexDataChar_KeyPress(rtxSend, e, TextNowPosition_U, HexDataCharCount_U, blnHasNeedAppendSpace_U)
+        ElseIf rbSend_A.Checked Then
+            MakeOneAMem(rtxSend, e.KeyChar, rtxSend.SelectionStart, blnASCIIInsert, bData, blnASCIIMemEstablish)
+        End If
+    End Sub
+
+    Private Sub rtxSend_KeyUp(sender As Object, e As KeyEventArgs) Handles rtxSend.KeyUp
+        If e.KeyCode = Keys.ControlKey Then blnCtrl = False
+        If rbSend_B.Checked Then
+            If blnBUCtrlV Then
+                HexData_CharPasteUp(TextNowPosition, HexDataCharCount, blnInsertMode, rtxSend)
+                blnBUCtrlV = False
+            Else
+                HexDataChar_KeyUp(rtxSend, e.KeyCode, e.KeyValue, TextNowPosition, HexDataCharCount, blnInsertMode, blnNeedInsertSpaceBehind, blnNeedInsertSpaceBefore, blnInsertNum)
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle = True Then HexData_CharScanToRight(rtxSend)
+            End If
+        ElseIf rbSend_U.Checked Then
+            If blnBUCtrlV Then
+                HexData_CharPasteUp(TextNowPosition_U, HexDataCharCount_U, blnInsertMode_U, rtxSend)
+                blnBUCtrlV = False
+            Else
+                HexDataChar_KeyUp(rtxSend, e.KeyCode, e.KeyValue, TextNowPosition_U, HexDataCharCount_U, blnInsertMode_U, blnNeedInsertSpaceBehind_U, blnNeedInsertSpaceBefore_U, blnInsertNum)
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle = True Then HexData_CharScanToRight(rtxSend)
+            End If
+        ElseIf rbSend_A.Checked And blnACtrlV Then
+            MakeACtrlVMem(rtxSend, rtxSend.SelectionStart, blnASCIIInsert, bData, blnASCIIMemEstablish)
+            blnACtrlV = False
+        End If
+    End Sub
+
+    Private Sub rtxSend_MouseDown(sender As Object, e As MouseEventArgs) Handles rtxSend.MouseDown
+        If rbSend_B.Checked Then
+            MousePositioned(TextNowPosition, HexDataCharCount, rtxSend)
+        ElseIf rbSend_U.Checked Then
+            MousePositioned(TextNowPosition_U, HexDataCharCount_U, rtxSend)
+        End If
+    End Sub
+
+    Private Sub btnSClear_Click(sender As Object, e As EventArgs) Handles btnSClear.Click
+        rtxSend.Clear()
+        bData = Nothing
+        bData_V = Nothing
+        blnASCIIMemEstablish = False
+        TextNowPosition = 0
+        HexDataCharCount = 0
+        TextNowPosition_U = 0
+        HexDataCharCount_U = 0
+    End Sub
+
+    Private Sub btnRClear_Click(sender As Object, e As EventArgs) Handles btnRClear.Click
+        txtReceive.Text = ""
+        bData_R = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' The file's bytes replace the send box, shown in binary; typing goes on at the end.
+    ''' </summary>
+    Private Sub btnImport_Click(sender As Object, e As EventArgs) Handles btnImport.Click
+        OpenFileDialog1.ShowDialog()
+        ' A missing or empty path skips the import with no message.
+        If Not IO.File.Exists(OpenFileDialog1.FileName) Then Exit Sub
+        Try
+            rbSend_B.Checked = True
+            bData = IO.File.ReadAllBytes(OpenFileDialog1.FileName)
+            rtxSend.Text = CBinA2BinShowStr(bData)
+            TextNowPosition = rtxSend.TextLength
+            HexDataCharCount = 0
+            deleteCount = 0
+            blnInsertMode = True
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Import")
+        End Try
+    End Sub
+
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Try
+            SerialPort1.Close()
+            btnClose.BackColor = Color.OrangeRed
+            btnOpen.BackColor = nbc
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Attention!")
+        End Try
+    End Sub
+
+    Private Sub btnAbout_Click(sender As Object, e As EventArgs) Handles btnAbout.Click
+        AboutBox1.ShowDialog()
     End Sub
 
 #End Region

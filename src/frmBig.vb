@@ -127,9 +127,10 @@ Partial Public Class frmBig
         ' Turning the IME off keeps keystrokes as single characters for hex entry.
         rtxSend.ImeMode = Windows.Forms.ImeMode.Disable
 
-        OldMode = 0
-        ' Mode 0 is the starting mode for both the send and receive converters.
-        OldMode_R = 0
+        OldMode = 1
+        ' Mode 1 (binary) is the starting mode for both the send and receive converters, as the
+        ' checked B buttons show.
+        OldMode_R = 1
 
     End Sub
     ''' <summary>

@@ -70,7 +70,7 @@ Public Class frmHead
     End Sub
 
     Private Sub txtAddHead_KeyUp(sender As Object, e As KeyEventArgs) Handles txtAddHead.KeyUp
-        HexDataChar_KeyUp(txtAddHead, e.KeyCode, blnHasNeedDeleteThree1, TextNowPosition1, HexDataCharCount1, blnInsertMode1, blnNeedInsertSpaceBehind1, blnNeedInsertSpaceBefore1, blnInsertNum)
+        HexDataChar_KeyUp(txtAddHead, e.KeyCode, e.KeyValue, TextNowPosition1, HexDataCharCount1, blnInsertMode1, blnNeedInsertSpaceBehind1, blnNeedInsertSpaceBefore1, blnInsertNum)
     End Sub
     ''' <summary>
     ''' Within this form the typed text reaches the shared state only here, and the settings are

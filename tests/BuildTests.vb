@@ -1,6 +1,10 @@
 ''' <summary>The start, the settings and the dialogs that the build issue fills.</summary>
 Public Class BuildTests
 
+    Sub New()
+        Fresh()
+    End Sub
+
     <Fact>
     Sub MainWindowOpensWithItsDataReceiveWindow()
         Dim app As New App.MyApplication
@@ -23,6 +27,8 @@ Public Class BuildTests
         Assert.Equal("0A 0B", again.Sec1Head)
         Assert.Equal(Drawing.Color.Yellow.ToArgb(), again.hBC.ToArgb())
         Assert.Equal("T"c, again.cRbSendMain)
+        ' A setting that this run never read keeps its value through the save.
+        Assert.Equal("23", again.cmbUniversalM)
     End Sub
 
     <Fact>
@@ -61,8 +67,6 @@ Public Class BuildTests
         shown.Show()
         Assert.Equal(20, shown.cmbBaud.SelectedIndex)
         shown.Close()
-        RSettings.cmbComnSelectedIndex = 0
-        RSettings.cmbBaudSelectedIndex2 = 0
     End Sub
 
     <Fact>

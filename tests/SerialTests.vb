@@ -8,11 +8,10 @@ Public Class SerialTests
     Private ReadOnly farEnd As New SerialPort("COM2") With {.ReadTimeout = 3000}
 
     Sub New()
+        Fresh()
         SerialStandIn.SerialWatcher.Start()
         farEnd.Open()
         farEnd.DiscardInBuffer()
-        RSettings.cmbComnSelectedIndex = 0
-        RSettings.cmbComnSelectedIndex2 = 0
     End Sub
 
     Sub Dispose() Implements IDisposable.Dispose

@@ -60,4 +60,45 @@ Friend Module UI
     Function CallPrivate(target As Object, name As String, ParamArray args() As Object) As Object
         Return target.GetType().GetMethod(name, Flags).Invoke(target, args)
     End Function
+
+    ''' <summary>
+    ''' Types into a box through the form's own KeyDown, KeyPress and KeyUp handlers of that box
+    ''' (named box_KeyDown ...), inserting each character as the box would when KeyPress leaves it
+    ''' unhandled. A Keys value presses that key; Left and Right also move the caret.
+    ''' </summary>
+    Sub TypeInto(form As Object, box As TextBoxBase, ParamArray keysOrText() As Object)
+        For Each item In keysOrText
+            If TypeOf item Is Keys Then
+                Press(form, box, item, Nothing)
+            Else
+                For Each c As Char In CStr(item)
+                    Press(form, box, CType(AscW(Char.ToUpper(c)), Keys), c)
+                Next
+            End If
+        Next
+    End Sub
+
+    Private Sub Press(form As Object, box As TextBoxBase, key As Keys, c As Char?)
+        Dim down As New KeyEventArgs(key)
+        CallPrivate(form, box.Name & "_KeyDown", box, down)
+        If key = Keys.Left Then box.SelectionStart = Math.Max(0, box.SelectionStart - 1)
+        If key = Keys.Right Then box.SelectionStart += 1
+        If c.HasValue AndAlso Not down.SuppressKeyPress Then
+            Dim press As New KeyPressEventArgs(c.Value)
+            CallPrivate(form, box.Name & "_KeyPress", box, press)
+            If Not press.Handled Then box.SelectedText = c.Value
+        End If
+        CallPrivate(form, box.Name & "_KeyUp", box, New KeyEventArgs(key))
+    End Sub
+
+    ''' <summary>
+    ''' Each test starts as a new user would: default settings, no saved send box, and the shared
+    ''' port and head settings as the program starts them.
+    ''' </summary>
+    Sub Fresh()
+        App.Settings.Reset()
+        IO.File.Delete(IO.Path.Combine(Application.StartupPath, "MainContext.xtx"))
+        RSettings = New privateModule.RSSettings
+        Heads = New privateModule.HeadASettings
+    End Sub
 End Module
