@@ -1392,10 +1392,12 @@ Module privateModule
         Return True
     End Function
     ''' <summary>
-    ''' Only bytes below 32 fail. Bytes above 127 pass, and an empty array gives True.
+    ''' Only bytes below 32 fail. Bytes above 127 pass, and an empty array, or Nothing for text
+    ''' with no hex in it, gives True.
     ''' </summary>
     Public Function isASCII(ByRef bData() As Byte) As Boolean
         Dim iTemp1 As Integer
+        If bData Is Nothing Then Return True
         For iTemp1 = 0 To bData.Length - 1
             If bData(iTemp1) < 32 Then
                 Return False

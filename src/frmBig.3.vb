@@ -453,13 +453,13 @@ Partial Public Class frmBig
 
     Private Sub btnExit_Click(sender As Object, e As EventArgs) Handles btnExit.Click
         ' The Close call is wrapped so that a port error is reported and the form is still
-        ' disposed.
+        ' closed.
         Try
             SerialPort1.Close()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Notice!")
         End Try
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub btnTotalCS_Click(sender As Object, e As EventArgs) Handles btnTotalCS.Click

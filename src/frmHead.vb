@@ -18,7 +18,7 @@ Public Class frmHead
     Dim blnInsertNum As Byte = 0
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     ''' <summary>
@@ -29,7 +29,7 @@ Public Class frmHead
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Heads.strHead = ""
         Heads.blnAddHead = False
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     ''' <summary>

@@ -6,9 +6,9 @@ Public Class frmHelp
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         ' Setting DialogResult ends a ShowDialog call and returns OK to the caller.
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
-        ' Dispose frees the form and its controls right after setting DialogResult, so this
-        ' instance cannot be shown again. Callers must create a new frmHelp for each showing.
-        Me.Dispose()
+        ' Close, not Dispose: under Mono, a dialog disposed inside ShowDialog leaves the other
+        ' windows disabled. Callers create a new frmHelp for each showing.
+        Me.Close()
     End Sub
 
     ''' <summary>

@@ -40,7 +40,7 @@ Partial Public Class frmMultiSection
             ' Indices 24 to 92 are the 69 section fields, three per section, so every field from j
             ' - 2 = 24 up to j = 92 gets formatted.
             For ins0 = 24 To 92
-                If GroupBox2.Controls(ins0).Text <> "" Then ScanBinFormatRight(GroupBox2.Controls(ins0).Text)
+                If GroupBox2.Controls(ins0).Text <> "" Then ScanBinFormatRight(GroupBox2.Controls(ins0))
             Next
         End If
     End Sub

@@ -41,7 +41,7 @@ Partial Public Class frmMultiSection
                 If Not Sec2Context.Text.Length < 2 Then
                     ' As for section 1, both operands of Or are evaluated every time, and a text
                     ' shorter than two characters leaves flag 1 unchanged.
-                    If Mid(Sec2Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec2Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec2Context.Text)) Then
                         blnBinaryCZeroFirst(1) = True
                     Else
                         blnBinaryCZeroFirst(1) = False
@@ -50,7 +50,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec3Context.Text = vbNullString Then
                 If Not Sec3Context.Text.Length < 2 Then
-                    If Mid(Sec3Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec3Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec3Context.Text)) Then
                         blnBinaryCZeroFirst(2) = True
                     Else
                         blnBinaryCZeroFirst(2) = False
@@ -59,7 +59,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec4Context.Text = vbNullString Then
                 If Not Sec4Context.Text.Length < 2 Then
-                    If Mid(Sec4Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec4Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec4Context.Text)) Then
                         blnBinaryCZeroFirst(3) = True
                     Else
                         blnBinaryCZeroFirst(3) = False
@@ -68,7 +68,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec5Context.Text = vbNullString Then
                 If Not Sec5Context.Text.Length < 2 Then
-                    If Mid(Sec5Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec5Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec5Context.Text)) Then
                         blnBinaryCZeroFirst(4) = True
                     Else
                         blnBinaryCZeroFirst(4) = False
@@ -77,7 +77,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec6Context.Text = vbNullString Then
                 If Not Sec6Context.Text.Length < 2 Then
-                    If Mid(Sec6Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec6Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec6Context.Text)) Then
                         blnBinaryCZeroFirst(5) = True
                     Else
                         blnBinaryCZeroFirst(5) = False
@@ -86,7 +86,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec7Context.Text = vbNullString Then
                 If Not Sec7Context.Text.Length < 2 Then
-                    If Mid(Sec7Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec7Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec7Context.Text)) Then
                         blnBinaryCZeroFirst(6) = True
                     Else
                         blnBinaryCZeroFirst(6) = False
@@ -95,7 +95,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec8Context.Text = vbNullString Then
                 If Not Sec8Context.Text.Length < 2 Then
-                    If Mid(Sec8Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec8Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec8Context.Text)) Then
                         blnBinaryCZeroFirst(7) = True
                     Else
                         blnBinaryCZeroFirst(7) = False
@@ -104,7 +104,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec9Context.Text = vbNullString Then
                 If Not Sec9Context.Text.Length < 2 Then
-                    If Mid(Sec9Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec9Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec9Context.Text)) Then
                         blnBinaryCZeroFirst(8) = True
                     Else
                         blnBinaryCZeroFirst(8) = False
@@ -113,7 +113,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec10Context.Text = vbNullString Then
                 If Not Sec10Context.Text.Length < 2 Then
-                    If Mid(Sec10Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec10Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec10Context.Text)) Then
                         blnBinaryCZeroFirst(9) = True
                     Else
                         blnBinaryCZeroFirst(9) = False
@@ -122,7 +122,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec11Context.Text = vbNullString Then
                 If Not Sec11Context.Text.Length < 2 Then
-                    If Mid(Sec11Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec11Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec11Context.Text)) Then
                         blnBinaryCZeroFirst(10) = True
                     Else
                         blnBinaryCZeroFirst(10) = False
@@ -131,7 +131,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec12Context.Text = vbNullString Then
                 If Not Sec12Context.Text.Length < 2 Then
-                    If Mid(Sec12Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec12Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec12Context.Text)) Then
                         blnBinaryCZeroFirst(11) = True
                     Else
                         blnBinaryCZeroFirst(11) = False
@@ -140,7 +140,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec13Context.Text = vbNullString Then
                 If Not Sec13Context.Text.Length < 2 Then
-                    If Mid(Sec13Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec13Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec13Context.Text)) Then
                         blnBinaryCZeroFirst(12) = True
                     Else
                         blnBinaryCZeroFirst(12) = False
@@ -149,7 +149,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec14Context.Text = vbNullString Then
                 If Not Sec14Context.Text.Length < 2 Then
-                    If Mid(Sec14Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec14Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec14Context.Text)) Then
                         blnBinaryCZeroFirst(13) = True
                     Else
                         blnBinaryCZeroFirst(13) = False
@@ -158,7 +158,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec15Context.Text = vbNullString Then
                 If Not Sec15Context.Text.Length < 2 Then
-                    If Mid(Sec15Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec15Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec15Context.Text)) Then
                         blnBinaryCZeroFirst(14) = True
                     Else
                         blnBinaryCZeroFirst(14) = False
@@ -167,7 +167,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec16Context.Text = vbNullString Then
                 If Not Sec16Context.Text.Length < 2 Then
-                    If Mid(Sec16Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec16Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec16Context.Text)) Then
                         blnBinaryCZeroFirst(15) = True
                     Else
                         blnBinaryCZeroFirst(15) = False
@@ -176,7 +176,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec17Context.Text = vbNullString Then
                 If Not Sec17Context.Text.Length < 2 Then
-                    If Mid(Sec17Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec17Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec17Context.Text)) Then
                         blnBinaryCZeroFirst(16) = True
                     Else
                         blnBinaryCZeroFirst(16) = False
@@ -185,7 +185,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec18Context.Text = vbNullString Then
                 If Not Sec18Context.Text.Length < 2 Then
-                    If Mid(Sec18Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec18Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec18Context.Text)) Then
                         blnBinaryCZeroFirst(17) = True
                     Else
                         blnBinaryCZeroFirst(17) = False
@@ -194,7 +194,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec19Context.Text = vbNullString Then
                 If Not Sec19Context.Text.Length < 2 Then
-                    If Mid(Sec19Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec19Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec19Context.Text)) Then
                         blnBinaryCZeroFirst(18) = True
                     Else
                         blnBinaryCZeroFirst(18) = False
@@ -203,7 +203,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec20Context.Text = vbNullString Then
                 If Not Sec20Context.Text.Length < 2 Then
-                    If Mid(Sec20Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec20Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec20Context.Text)) Then
                         blnBinaryCZeroFirst(19) = True
                     Else
                         blnBinaryCZeroFirst(19) = False
@@ -212,7 +212,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec21Context.Text = vbNullString Then
                 If Not Sec21Context.Text.Length < 2 Then
-                    If Mid(Sec21Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec21Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec21Context.Text)) Then
                         blnBinaryCZeroFirst(20) = True
                     Else
                         blnBinaryCZeroFirst(20) = False
@@ -221,7 +221,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec22Context.Text = vbNullString Then
                 If Not Sec22Context.Text.Length < 2 Then
-                    If Mid(Sec22Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec22Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec22Context.Text)) Then
                         blnBinaryCZeroFirst(21) = True
                     Else
                         blnBinaryCZeroFirst(21) = False
@@ -230,7 +230,7 @@ Partial Public Class frmMultiSection
             End If
             If Not Sec23Context.Text = vbNullString Then
                 If Not Sec23Context.Text.Length < 2 Then
-                    If Mid(Sec23Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec1Context.Text)) Then
+                    If Mid(Sec23Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(Sec23Context.Text)) Then
                         ' Index 22 is the last slot, for section 23, which is the upper bound the
                         ' array has to cover.
                         blnBinaryCZeroFirst(22) = True
@@ -258,154 +258,154 @@ Partial Public Class frmMultiSection
             ' Sections 2 to 23 repeat this branch's pattern: an emptiness check only, no length
             ' check, and the flag at the section number minus one.
             If Not Sec2Context.Text = vbNullString Then
-                If Mid(Sec2Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec2Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec2Context.Text))) Then
                     blnBinaryCZeroFirst(1) = True
                 Else
                     blnBinaryCZeroFirst(1) = False
                 End If
             End If
             If Not Sec3Context.Text = vbNullString Then
-                If Mid(Sec3Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec3Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec3Context.Text))) Then
                     blnBinaryCZeroFirst(2) = True
                 Else
                     blnBinaryCZeroFirst(2) = False
                 End If
             End If
             If Not Sec4Context.Text = vbNullString Then
-                If Mid(Sec4Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec4Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec4Context.Text))) Then
                     blnBinaryCZeroFirst(3) = True
                 Else
                     blnBinaryCZeroFirst(3) = False
                 End If
             End If
             If Not Sec5Context.Text = vbNullString Then
-                If Mid(Sec5Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec5Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec5Context.Text))) Then
                     blnBinaryCZeroFirst(4) = True
                 Else
                     blnBinaryCZeroFirst(4) = False
                 End If
             End If
             If Not Sec6Context.Text = vbNullString Then
-                If Mid(Sec6Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec6Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec6Context.Text))) Then
                     blnBinaryCZeroFirst(5) = True
                 Else
                     blnBinaryCZeroFirst(5) = False
                 End If
             End If
             If Not Sec7Context.Text = vbNullString Then
-                If Mid(Sec7Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec7Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec7Context.Text))) Then
                     blnBinaryCZeroFirst(6) = True
                 Else
                     blnBinaryCZeroFirst(6) = False
                 End If
             End If
             If Not Sec8Context.Text = vbNullString Then
-                If Mid(Sec8Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec8Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec8Context.Text))) Then
                     blnBinaryCZeroFirst(7) = True
                 Else
                     blnBinaryCZeroFirst(7) = False
                 End If
             End If
             If Not Sec9Context.Text = vbNullString Then
-                If Mid(Sec9Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec9Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec9Context.Text))) Then
                     blnBinaryCZeroFirst(8) = True
                 Else
                     blnBinaryCZeroFirst(8) = False
                 End If
             End If
             If Not Sec10Context.Text = vbNullString Then
-                If Mid(Sec10Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec10Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec10Context.Text))) Then
                     blnBinaryCZeroFirst(9) = True
                 Else
                     blnBinaryCZeroFirst(9) = False
                 End If
             End If
             If Not Sec11Context.Text = vbNullString Then
-                If Mid(Sec11Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec11Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec11Context.Text))) Then
                     blnBinaryCZeroFirst(10) = True
                 Else
                     blnBinaryCZeroFirst(10) = False
                 End If
             End If
             If Not Sec12Context.Text = vbNullString Then
-                If Mid(Sec12Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec12Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec12Context.Text))) Then
                     blnBinaryCZeroFirst(11) = True
                 Else
                     blnBinaryCZeroFirst(11) = False
                 End If
             End If
             If Not Sec13Context.Text = vbNullString Then
-                If Mid(Sec13Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec13Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec13Context.Text))) Then
                     blnBinaryCZeroFirst(12) = True
                 Else
                     blnBinaryCZeroFirst(12) = False
                 End If
             End If
             If Not Sec14Context.Text = vbNullString Then
-                If Mid(Sec14Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec14Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec14Context.Text))) Then
                     blnBinaryCZeroFirst(13) = True
                 Else
                     blnBinaryCZeroFirst(13) = False
                 End If
             End If
             If Not Sec15Context.Text = vbNullString Then
-                If Mid(Sec15Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec15Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec15Context.Text))) Then
                     blnBinaryCZeroFirst(14) = True
                 Else
                     blnBinaryCZeroFirst(14) = False
                 End If
             End If
             If Not Sec16Context.Text = vbNullString Then
-                If Mid(Sec16Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec16Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec16Context.Text))) Then
                     blnBinaryCZeroFirst(15) = True
                 Else
                     blnBinaryCZeroFirst(15) = False
                 End If
             End If
             If Not Sec17Context.Text = vbNullString Then
-                If Mid(Sec17Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec17Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec17Context.Text))) Then
                     blnBinaryCZeroFirst(16) = True
                 Else
                     blnBinaryCZeroFirst(16) = False
                 End If
             End If
             If Not Sec18Context.Text = vbNullString Then
-                If Mid(Sec18Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec18Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec18Context.Text))) Then
                     blnBinaryCZeroFirst(17) = True
                 Else
                     blnBinaryCZeroFirst(17) = False
                 End If
             End If
             If Not Sec19Context.Text = vbNullString Then
-                If Mid(Sec19Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec19Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec19Context.Text))) Then
                     blnBinaryCZeroFirst(18) = True
                 Else
                     blnBinaryCZeroFirst(18) = False
                 End If
             End If
             If Not Sec20Context.Text = vbNullString Then
-                If Mid(Sec20Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec20Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec20Context.Text))) Then
                     blnBinaryCZeroFirst(19) = True
                 Else
                     blnBinaryCZeroFirst(19) = False
                 End If
             End If
             If Not Sec21Context.Text = vbNullString Then
-                If Mid(Sec21Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec21Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec21Context.Text))) Then
                     blnBinaryCZeroFirst(20) = True
                 Else
                     blnBinaryCZeroFirst(20) = False
                 End If
             End If
             If Not Sec22Context.Text = vbNullString Then
-                If Mid(Sec22Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec22Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec22Context.Text))) Then
                     blnBinaryCZeroFirst(21) = True
                 Else
                     blnBinaryCZeroFirst(21) = False
                 End If
             End If
             If Not Sec23Context.Text = vbNullString Then
-                If Mid(Sec23Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec1Context.Text))) Then
+                If Mid(Sec23Context.Text, 1, 2) = "00" Or Not isASCII(CBinShowStr2BinA(CStr2BinShowStr(Sec23Context.Text))) Then
                     blnBinaryCZeroFirst(22) = True
                 Else
                     blnBinaryCZeroFirst(22) = False

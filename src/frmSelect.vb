@@ -13,7 +13,7 @@ Public Class frmSelect
             iUniversal_US.bj = iEncodingCode.GetEncodingCode(cmbUniversal_U.SelectedIndex)
         End If
         ' The values already stored in USelection and iUniversal_US stay after the dialog closes.
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub cmbUniversal_U_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbUniversal_U.SelectedIndexChanged

@@ -93,12 +93,13 @@ Friend Module UI
 
     ''' <summary>
     ''' Each test starts as a new user would: default settings, no saved send box, and the shared
-    ''' port and head settings as the program starts them.
+    ''' port, head and received-bytes memory as the program starts them.
     ''' </summary>
     Sub Fresh()
         App.Settings.Reset()
         IO.File.Delete(IO.Path.Combine(Application.StartupPath, "MainContext.xtx"))
         RSettings = New privateModule.RSSettings
         Heads = New privateModule.HeadASettings
+        pReceive = New PrivateM_Module.ReceiveMemory
     End Sub
 End Module
