@@ -376,6 +376,8 @@ Partial Public Class frmMultiSection
     Private Sub SerialPort1_DataReceived(ByVal sender As System.Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
         Dim d As New ChangeRVModeDG(AddressOf ChangeRVMode)
         Invoke(d)
+        ' A Data Receive window that the user closed is opened again for the data.
+        Invoke(New BringToFrontCallback(AddressOf BtFSafeThread))
         AppendThread = New Threading.Thread(AddressOf SafeReceive)
         AppendThread.Start()
     End Sub

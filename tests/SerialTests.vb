@@ -96,4 +96,38 @@ Public Class SerialTests
         farEnd.Write(New Byte() {&H31, &H32, &H33}, 0, 3)
         Assert.True(Pump(Function() big.txtReceive.Text.Contains("31 32 33")), big.txtReceive.Text)
     End Sub
+
+    <Fact>
+    Sub CycleSendRepeatsTheSectionsWithTheirIntervalUntilStopped()
+        Dim main As New frmMultiSection
+        main.Show()
+        main.btnOpen.PerformClick()
+        main.Sec1Context.Text = "01"
+        main.Sec2Context.Text = "02"
+        main.txtMicroSec.Text = "100"
+        Dim started = DateTime.Now
+        main.btnSend.PerformClick()
+        Assert.True(DateTime.Now - started >= TimeSpan.FromMilliseconds(180))
+        Assert.Equal("01 02", FarEndReads(2))
+
+        main.btnCyecle.PerformClick()
+        Pump(Function() farEnd.BytesToRead >= 6)
+        main.btnStop.PerformClick()
+        Pump(Function() False, 0.5)
+        Dim sent = FarEndReads(6)
+        Assert.StartsWith("01 02 01 02 01 02", sent)
+        Pump(Function() False, 0.5)
+        Assert.Equal(0, farEnd.BytesToRead)
+    End Sub
+
+    <Fact>
+    Sub AClosedDataReceiveWindowOpensAgainForNewData()
+        Dim main As New frmMultiSection
+        main.Show()
+        main.btnOpen.PerformClick()
+        CType(Field(main, "frmReceive"), Form).Close()
+        farEnd.Write(New Byte() {&H7E, &H7F, &H80}, 0, 3)
+        Assert.True(Pump(Function() CType(Field(main, "frmReceive"), frmDataReceive).Visible AndAlso
+                                    CType(Field(main, "frmReceive"), frmDataReceive).txtReceive.Text.Contains("7E 7F 80")))
+    End Sub
 End Class
