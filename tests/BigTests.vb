@@ -155,4 +155,15 @@ Public Class BigTests
         Assert.Equal("AA CD BB", Heads.strHead)
         Heads.blnAddHead = False
     End Sub
+
+    <Fact>
+    Sub AboutButtonOpensTheAboutBox()
+        Dim shown As Form = Nothing
+        WhenShown(Function(f) TypeOf f Is AboutBox1, Sub(f)
+                                                         shown = f
+                                                         f.Close()
+                                                     End Sub)
+        big.btnAbout.PerformClick()
+        Assert.NotNull(shown)
+    End Sub
 End Class

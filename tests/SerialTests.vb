@@ -95,6 +95,12 @@ Public Class SerialTests
 
         farEnd.Write(New Byte() {&H31, &H32, &H33}, 0, 3)
         Assert.True(Pump(Function() big.txtReceive.Text.Contains("31 32 33")), big.txtReceive.Text)
+
+        big.btnClose.PerformClick()
+        Assert.False(port.IsOpen)
+        big.btnOpen.PerformClick()
+        big.Close()
+        Assert.False(port.IsOpen)
     End Sub
 
     <Fact>
