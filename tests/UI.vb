@@ -52,10 +52,6 @@ Friend Module UI
         Return target.GetType().GetProperty(name, Flags).GetValue(target)
     End Function
 
-    Sub SetField(target As Object, name As String, value As Object)
-        target.GetType().GetField(name, Flags).SetValue(target, value)
-    End Sub
-
     ''' <summary>Calls a private handler or helper of the form by name.</summary>
     Function CallPrivate(target As Object, name As String, ParamArray args() As Object) As Object
         Return target.GetType().GetMethod(name, Flags).Invoke(target, args)
