@@ -290,6 +290,7 @@ Module privateModule
     ''' SelectionStart and MaxLength.
     ''' </summary>
     Public Sub HexDataChar_KeyDown(ByRef TextNowPosition As Integer, ByRef HexDataCharCount As Integer, ByRef deleteCount As Integer, ByRef blnInsertMode As Boolean, ByRef rTextObject As Object, ByVal KeyCode As System.Windows.Forms.Keys, ByVal KeyValue As Integer, ByVal iLineChar As Integer)
+        KeyValue = KeyValue And Keys.KeyCode ' Mono keeps the modifier bits in KeyValue
         ' Chr of the key code decides what counts as a hex key. Codes 48 to 57 and 65 to 70 count.
         ' NumPad1 to NumPad6 (97 to 102) also count, because they map to "a" to "f". NumPad0 and
         ' NumPad7 to NumPad9 do not.
@@ -476,10 +477,11 @@ Module privateModule
     End Sub
     ''' <summary>
     ''' Single-line variant. Up and Down act as Left and Right, and Home and End go to the ends of
-    ''' the text. KeyValue is a Byte, so callers must pass a key value in 0 to 255.
+    ''' the text.
     ''' </summary>
     Public Sub OneLineHexDataChar_KeyDown(ByRef TextNowPosition As Integer, ByRef HexDataCharCount As Integer, ByRef deleteCount As Integer, ByRef blnInsertMode As Boolean, _
-    ByRef rTextObject As Object, ByVal KeyCode As System.Windows.Forms.Keys, ByVal KeyValue As Byte)
+    ByRef rTextObject As Object, ByVal KeyCode As System.Windows.Forms.Keys, ByVal KeyValue As Integer)
+        KeyValue = KeyValue And Keys.KeyCode
         If IsNumeric("&H" & Chr(KeyValue)) Then
             If Not KeyDownKeyCode = KeyCode Then
                 KeyDownKeyCode = KeyCode
@@ -629,6 +631,7 @@ Module privateModule
     Public Sub HexDataChar_KeyUp(ByRef rTextObject As Object, ByVal KeyCode As System.Windows.Forms.Keys, _
     ByVal KeyValue As Integer, ByRef TextNowPosition As Integer, ByRef HexDataCharCount As Integer, ByRef blnInsertMode As Boolean, _
     ByRef blnNeedInsertSpaceBehind As Boolean, ByRef blnNeedInsertSpaceBefore As Boolean, ByRef intInsertNum As Byte)
+        KeyValue = KeyValue And Keys.KeyCode
         If IsNumeric("&H" & Chr(KeyValue)) Then
             ' Only runs when the cursor is at least two characters before the end. Typing at the
             ' end gets its space in HexDataChar_KeyPress.
@@ -697,7 +700,7 @@ Module privateModule
         Dim iBits As Integer
         iTextLength = rTextObject.TextLength
         ii = 1
-        While ii <= iTextLength
+        While ii <= rTextObject.TextLength
             iBits = 0
             If ii = rTextObject.TextLength Then
                 If IsNumeric("&H" & Mid(rTextObject.Text, ii, 1)) Then
@@ -711,16 +714,16 @@ Module privateModule
                 Next
             End If
             If iBits = 3 Then
-                rTextObject.Text.Insert(ii + 2, " ")
+                rTextObject.Text = rTextObject.Text.Insert(ii + 1, " ")
             ElseIf iBits = 2 Then
                 If ii + 1 = rTextObject.TextLength Then
                 Else
                     If Not IsNumeric("&H" & Mid(rTextObject.Text, ii, 1)) Then
-                        rTextObject.Text.Remove(ii, 1)
+                        rTextObject.Text = rTextObject.Text.Remove(ii - 1, 1)
                     ElseIf Not IsNumeric("&H" & Mid(rTextObject.Text, ii + 1, 1)) Then
-                        rTextObject.Text.Remove(ii + 1, 1)
+                        rTextObject.Text = rTextObject.Text.Remove(ii, 1)
                     ElseIf Not Mid(rTextObject.Text, ii + 2, 1) = " " Then
-                        rTextObject.Text.Insert(ii + 2, " ")
+                        rTextObject.Text = rTextObject.Text.Insert(ii + 1, " ")
                     Else
                         'do nothing
                     End If
@@ -729,34 +732,34 @@ Module privateModule
                 If ii = rTextObject.TextLength Then
                 ElseIf ii + 1 = rTextObject.TextLength Then
                     If IsNumeric("&H" & Mid(rTextObject.Text, ii, 1)) Then
-                        rTextObject.Text.Remove(ii + 1, 1)
+                        rTextObject.Text = rTextObject.Text.Remove(ii, 1)
                     ElseIf IsNumeric("&H" & Mid(rTextObject.Text, ii + 1, 1)) Then
-                        rTextObject.Text.Remove(ii, 1)
+                        rTextObject.Text = rTextObject.Text.Remove(ii - 1, 1)
                     End If
                 Else
                     If IsNumeric("&H" & Mid(rTextObject.Text, ii, 1)) And _
                     Not IsNumeric("&H" & Mid(rTextObject.Text, ii + 1, 1)) And _
                     Not IsNumeric("&H" & Mid(rTextObject.Text, ii + 2, 1)) Then
-                        rTextObject.Text.Remove(ii + 1, 2)
+                        rTextObject.Text = rTextObject.Text.Remove(ii, 2)
                     ElseIf Not IsNumeric("&H" & Mid(rTextObject.Text, ii, 1)) And _
                     IsNumeric("&H" & Mid(rTextObject.Text, ii + 1, 1)) And _
                     Not IsNumeric("&H" & Mid(rTextObject.Text, ii + 2, 1)) Then
-                        rTextObject.Text.Remove(ii, 1)
-                        rTextObject.Text.Remove(ii + 2, 1)
+                        rTextObject.Text = rTextObject.Text.Remove(ii - 1, 1)
+                        rTextObject.Text = rTextObject.Text.Remove(ii, 1)
                     ElseIf Not IsNumeric("&H" & Mid(rTextObject.Text, ii, 1)) And _
                     Not IsNumeric("&H" & Mid(rTextObject.Text, ii + 1, 1)) And IsNumeric("&H" & Mid(rTextObject.Text, ii + 2, 1)) Then
-                        rTextObject.Text.Remove(ii, 2)
+                        rTextObject.Text = rTextObject.Text.Remove(ii - 1, 2)
                     End If
                 End If
             ElseIf iBits = 0 Then
                 If ii = rTextObject.TextLength Then
-                    rTextObject.Text.Remove(ii, 1)
+                    rTextObject.Text = rTextObject.Text.Remove(ii - 1, 1)
                 ElseIf ii + 1 = rTextObject.TextLength Then
-                    rTextObject.Text.Remove(ii, 2)
+                    rTextObject.Text = rTextObject.Text.Remove(ii - 1, 2)
                 ElseIf ii + 2 = rTextObject.TextLength Then
-                    rTextObject.Text.Remove(ii, 3)
+                    rTextObject.Text = rTextObject.Text.Remove(ii - 1, 3)
                 Else
-                    rTextObject.Text.Remove(ii, 3)
+                    rTextObject.Text = rTextObject.Text.Remove(ii - 1, 3)
                 End If
             End If
             If Not IsNumeric("&H" & Mid(rTextObject.Text, ii, 1)) Or _
@@ -764,16 +767,16 @@ Module privateModule
             Not Mid(rTextObject.Text, ii + 2, 1) = " " Then
                 If ii <= rTextObject.TextLength And ii >= rTextObject.TextLength - 3 Then
                     If iBits = 3 Then
-                        rTextObject.Text.Insert(ii + 2, " ")
+                        rTextObject.Text = rTextObject.Text.Insert(ii + 1, " ")
                     ElseIf iBits = 2 Then
                         If ii + 1 = rTextObject.TextLength Then
                         Else
                             If Not IsNumeric("&H" & Mid(rTextObject.Text, ii, 1)) Then
-                                rTextObject.Text.Remove(ii, 1)
+                                rTextObject.Text = rTextObject.Text.Remove(ii - 1, 1)
                             ElseIf Not IsNumeric("&H" & Mid(rTextObject.Text, ii + 1, 1)) Then
-                                rTextObject.Text.Remove(ii + 1, 1)
+                                rTextObject.Text = rTextObject.Text.Remove(ii, 1)
                             ElseIf Not Mid(rTextObject.Text, ii + 2, 1) = " " Then
-                                rTextObject.Text.Insert(ii + 2, " ")
+                                rTextObject.Text = rTextObject.Text.Insert(ii + 1, " ")
                             Else
                                 'do nothing
                             End If
@@ -782,35 +785,35 @@ Module privateModule
                         If ii = rTextObject.TextLength Then
                         ElseIf ii + 1 = rTextObject.TextLength Then
                             If IsNumeric("&H" & Mid(rTextObject.Text, ii, 1)) Then
-                                rTextObject.Text.Remove(ii + 1, 1)
+                                rTextObject.Text = rTextObject.Text.Remove(ii, 1)
                             ElseIf IsNumeric("&H" & Mid(rTextObject.Text, ii + 1, 1)) Then
-                                rTextObject.Text.Remove(ii, 1)
+                                rTextObject.Text = rTextObject.Text.Remove(ii - 1, 1)
                             End If
                         Else
                             If IsNumeric("&H" & Mid(rTextObject.Text, ii, 1)) And _
                             Not IsNumeric("&H" & Mid(rTextObject.Text, ii + 1, 1)) And _
                             Not IsNumeric("&H" & Mid(rTextObject.Text, ii + 2, 1)) Then
-                                rTextObject.Text.Remove(ii + 1, 2)
+                                rTextObject.Text = rTextObject.Text.Remove(ii, 2)
                             ElseIf Not IsNumeric("&H" & Mid(rTextObject.Text, ii, 1)) And _
                             IsNumeric("&H" & Mid(rTextObject.Text, ii + 1, 1)) And _
                             Not IsNumeric("&H" & Mid(rTextObject.Text, ii + 2, 1)) Then
-                                rTextObject.Text.Remove(ii, 1)
-                                rTextObject.Text.Remove(ii + 2, 1)
+                                rTextObject.Text = rTextObject.Text.Remove(ii - 1, 1)
+                                rTextObject.Text = rTextObject.Text.Remove(ii, 1)
                             ElseIf Not IsNumeric("&H" & Mid(rTextObject.Text, ii, 1)) And _
                             Not IsNumeric("&H" & Mid(rTextObject.Text, ii + 1, 1)) And _
                             IsNumeric("&H" & Mid(rTextObject.Text, ii + 2, 1)) Then
-                                rTextObject.Text.Remove(ii, 2)
+                                rTextObject.Text = rTextObject.Text.Remove(ii - 1, 2)
                             End If
                         End If
                     ElseIf iBits = 0 Then
                         If ii = rTextObject.TextLength Then
-                            rTextObject.Text.Remove(ii, 1)
+                            rTextObject.Text = rTextObject.Text.Remove(ii - 1, 1)
                         ElseIf ii + 1 = rTextObject.TextLength Then
-                            rTextObject.Text.Remove(ii, 2)
+                            rTextObject.Text = rTextObject.Text.Remove(ii - 1, 2)
                         ElseIf ii + 2 = rTextObject.TextLength Then
-                            rTextObject.Text.Remove(ii, 3)
+                            rTextObject.Text = rTextObject.Text.Remove(ii - 1, 3)
                         Else
-                            rTextObject.Text.Remove(ii, 3)
+                            rTextObject.Text = rTextObject.Text.Remove(ii - 1, 3)
                         End If
                     End If
                     Exit While

@@ -26,7 +26,7 @@ Partial Public Class frmMultiSection
                 e.SuppressKeyPress = True
             Else
                 ' CByte accepts only key values from 0 to 255.
-                OneLineHexDataChar_KeyDown(TextNowPositionH(17), HexDataCharCountH(17), deleteCountH(17), blnInsertModeH(17), Sec18Head, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionH(17), HexDataCharCountH(17), deleteCountH(17), blnInsertModeH(17), Sec18Head, e.KeyCode, e.KeyValue)
             End If
         ElseIf rbSend_U.Checked Then
             If My.Computer.Keyboard.CtrlKeyDown And e.KeyCode = Keys.V Then
@@ -34,7 +34,7 @@ Partial Public Class frmMultiSection
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionH_U(17), HexDataCharCountH_U(17), deleteCountH_U(17), blnInsertModeH_U(17), Sec18Head, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionH_U(17), HexDataCharCountH_U(17), deleteCountH_U(17), blnInsertModeH_U(17), Sec18Head, e.KeyCode, e.KeyValue)
             End If
         End If
     End Sub
@@ -69,7 +69,7 @@ Partial Public Class frmMultiSection
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionC(17), HexDataCharCountC(17), deleteCountC(17), blnInsertModeC(17), Sec18Context, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionC(17), HexDataCharCountC(17), deleteCountC(17), blnInsertModeC(17), Sec18Context, e.KeyCode, e.KeyValue)
             End If
         ElseIf rbSend_U.Checked Then
             If My.Computer.Keyboard.CtrlKeyDown And e.KeyCode = Keys.V Then
@@ -77,7 +77,7 @@ Partial Public Class frmMultiSection
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionC_U(17), HexDataCharCountC_U(17), deleteCountC_U(17), blnInsertModeC_U(17), Sec18Context, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionC_U(17), HexDataCharCountC_U(17), deleteCountC_U(17), blnInsertModeC_U(17), Sec18Context, e.KeyCode, e.KeyValue)
             End If
         ElseIf rbSend_A.Checked Then
             ' The flag is raised when the Control key itself goes down, ahead of the V.
@@ -172,7 +172,7 @@ Partial Public Class frmMultiSection
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionE(17), HexDataCharCountE(17), deleteCountE(17), blnInsertModeE(17), Sec18End, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionE(17), HexDataCharCountE(17), deleteCountE(17), blnInsertModeE(17), Sec18End, e.KeyCode, e.KeyValue)
             End If
         ElseIf rbSend_U.Checked Then
             If My.Computer.Keyboard.CtrlKeyDown And e.KeyCode = Keys.V Then
@@ -180,7 +180,7 @@ Partial Public Class frmMultiSection
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionE_U(17), HexDataCharCountE_U(17), deleteCountE_U(17), blnInsertModeE_U(17), Sec18End, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionE_U(17), HexDataCharCountE_U(17), deleteCountE_U(17), blnInsertModeE_U(17), Sec18End, e.KeyCode, e.KeyValue)
             End If
         End If
     End Sub
@@ -208,7 +208,7 @@ Partial Public Class frmMultiSection
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionH(18), HexDataCharCountH(18), deleteCountH(18), blnInsertModeH(18), Sec19Head, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionH(18), HexDataCharCountH(18), deleteCountH(18), blnInsertModeH(18), Sec19Head, e.KeyCode, e.KeyValue)
             End If
         ElseIf rbSend_U.Checked Then
             If My.Computer.Keyboard.CtrlKeyDown And e.KeyCode = Keys.V Then
@@ -216,7 +216,7 @@ Partial Public Class frmMultiSection
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionH_U(18), HexDataCharCountH_U(18), deleteCountH_U(18), blnInsertModeH_U(18), Sec19Head, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionH_U(18), HexDataCharCountH_U(18), deleteCountH_U(18), blnInsertModeH_U(18), Sec19Head, e.KeyCode, e.KeyValue)
             End If
         End If
     End Sub
@@ -247,7 +247,7 @@ Partial Public Class frmMultiSection
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionC(18), HexDataCharCountC(18), deleteCountC(18), blnInsertModeC(18), Sec19Context, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionC(18), HexDataCharCountC(18), deleteCountC(18), blnInsertModeC(18), Sec19Context, e.KeyCode, e.KeyValue)
             End If
         ElseIf rbSend_U.Checked Then
             If My.Computer.Keyboard.CtrlKeyDown And e.KeyCode = Keys.V Then
@@ -255,7 +255,7 @@ Partial Public Class frmMultiSection
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionC_U(18), HexDataCharCountC_U(18), deleteCountC_U(18), blnInsertModeC_U(18), Sec19Context, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionC_U(18), HexDataCharCountC_U(18), deleteCountC_U(18), blnInsertModeC_U(18), Sec19Context, e.KeyCode, e.KeyValue)
             End If
         ElseIf rbSend_A.Checked Then
             If e.KeyCode = Keys.ControlKey Then

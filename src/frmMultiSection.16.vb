@@ -18,7 +18,7 @@ Partial Public Class frmMultiSection
                 ' The box holds one line of hex, so Enter must not reach the text.
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionE(18), HexDataCharCountE(18), deleteCountE(18), blnInsertModeE(18), Sec19End, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionE(18), HexDataCharCountE(18), deleteCountE(18), blnInsertModeE(18), Sec19End, e.KeyCode, e.KeyValue)
             End If
         ElseIf rbSend_U.Checked Then
             If My.Computer.Keyboard.CtrlKeyDown And e.KeyCode = Keys.V Then
@@ -27,7 +27,7 @@ Partial Public Class frmMultiSection
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionE_U(18), HexDataCharCountE_U(18), deleteCountE_U(18), blnInsertModeE_U(18), Sec19End, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionE_U(18), HexDataCharCountE_U(18), deleteCountE_U(18), blnInsertModeE_U(18), Sec19End, e.KeyCode, e.KeyValue)
             End If
         End If
     End Sub
@@ -62,7 +62,7 @@ Partial Public Class frmMultiSection
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionH(19), HexDataCharCountH(19), deleteCountH(19), blnInsertModeH(19), Sec20Head, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionH(19), HexDataCharCountH(19), deleteCountH(19), blnInsertModeH(19), Sec20Head, e.KeyCode, e.KeyValue)
             End If
         ElseIf rbSend_U.Checked Then
             If My.Computer.Keyboard.CtrlKeyDown And e.KeyCode = Keys.V Then
@@ -71,7 +71,7 @@ Partial Public Class frmMultiSection
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionH_U(19), HexDataCharCountH_U(19), deleteCountH_U(19), blnInsertModeH_U(19), Sec20Head, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionH_U(19), HexDataCharCountH_U(19), deleteCountH_U(19), blnInsertModeH_U(19), Sec20Head, e.KeyCode, e.KeyValue)
             End If
         End If
     End Sub
@@ -111,7 +111,7 @@ Partial Public Class frmMultiSection
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionC(19), HexDataCharCountC(19), deleteCountC(19), blnInsertModeC(19), Sec20Context, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionC(19), HexDataCharCountC(19), deleteCountC(19), blnInsertModeC(19), Sec20Context, e.KeyCode, e.KeyValue)
             End If
         ElseIf rbSend_U.Checked Then
             If My.Computer.Keyboard.CtrlKeyDown And e.KeyCode = Keys.V Then
@@ -119,7 +119,7 @@ Partial Public Class frmMultiSection
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionC_U(19), HexDataCharCountC_U(19), deleteCountC_U(19), blnInsertModeC_U(19), Sec20Context, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionC_U(19), HexDataCharCountC_U(19), deleteCountC_U(19), blnInsertModeC_U(19), Sec20Context, e.KeyCode, e.KeyValue)
             End If
         ElseIf rbSend_A.Checked Then
             If e.KeyCode = Keys.ControlKey Then
@@ -203,7 +203,7 @@ Partial Public Class frmMultiSection
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionE(19), HexDataCharCountE(19), deleteCountE(19), blnInsertModeE(19), Sec20End, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionE(19), HexDataCharCountE(19), deleteCountE(19), blnInsertModeE(19), Sec20End, e.KeyCode, e.KeyValue)
             End If
         ElseIf rbSend_U.Checked Then
             If My.Computer.Keyboard.CtrlKeyDown And e.KeyCode = Keys.V Then
@@ -212,7 +212,7 @@ Partial Public Class frmMultiSection
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionE_U(19), HexDataCharCountE_U(19), deleteCountE_U(19), blnInsertModeE_U(19), Sec20End, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionE_U(19), HexDataCharCountE_U(19), deleteCountE_U(19), blnInsertModeE_U(19), Sec20End, e.KeyCode, e.KeyValue)
             End If
         End If
     End Sub
@@ -243,7 +243,7 @@ Partial Public Class frmMultiSection
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionH(20), HexDataCharCountH(20), deleteCountH(20), blnInsertModeH(20), Sec21Head, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionH(20), HexDataCharCountH(20), deleteCountH(20), blnInsertModeH(20), Sec21Head, e.KeyCode, e.KeyValue)
             End If
         ElseIf rbSend_U.Checked Then
             If My.Computer.Keyboard.CtrlKeyDown And e.KeyCode = Keys.V Then
@@ -252,7 +252,7 @@ Partial Public Class frmMultiSection
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionH_U(20), HexDataCharCountH_U(20), deleteCountH_U(20), blnInsertModeH_U(20), Sec21Head, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionH_U(20), HexDataCharCountH_U(20), deleteCountH_U(20), blnInsertModeH_U(20), Sec21Head, e.KeyCode, e.KeyValue)
             End If
         End If
     End Sub
@@ -289,7 +289,7 @@ Partial Public Class frmMultiSection
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionC(20), HexDataCharCountC(20), deleteCountC(20), blnInsertModeC(20), Sec21Context, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionC(20), HexDataCharCountC(20), deleteCountC(20), blnInsertModeC(20), Sec21Context, e.KeyCode, e.KeyValue)
             End If
         ElseIf rbSend_U.Checked Then
             If My.Computer.Keyboard.CtrlKeyDown And e.KeyCode = Keys.V Then
@@ -297,7 +297,7 @@ Partial Public Class frmMultiSection
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
-                OneLineHexDataChar_KeyDown(TextNowPositionC_U(20), HexDataCharCountC_U(20), deleteCountC_U(20), blnInsertModeC_U(20), Sec21Context, e.KeyCode, CByte(e.KeyValue))
+                OneLineHexDataChar_KeyDown(TextNowPositionC_U(20), HexDataCharCountC_U(20), deleteCountC_U(20), blnInsertModeC_U(20), Sec21Context, e.KeyCode, e.KeyValue)
             End If
         ElseIf rbSend_A.Checked Then
             If e.KeyCode = Keys.ControlKey Then

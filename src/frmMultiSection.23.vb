@@ -256,7 +256,7 @@ Partial Public Class frmMultiSection
     Private Sub txtMicroSec_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMicroSec.KeyDown
         ' Only digit keys plus Back, Delete, Left and Right reach the box. Every other key is
         ' dropped here before it can change the text.
-        If Not (IsNumeric(privateModule.ChrN(e.KeyValue))) And Not (e.KeyCode = Keys.Back) And Not (e.KeyCode = Keys.Delete) And Not (e.KeyCode = Keys.Left) And Not (e.KeyCode = Keys.Right) Then
+        If Not (IsNumeric(privateModule.ChrN(e.KeyCode))) And Not (e.KeyCode = Keys.Back) And Not (e.KeyCode = Keys.Delete) And Not (e.KeyCode = Keys.Left) And Not (e.KeyCode = Keys.Right) Then
             e.SuppressKeyPress = True
         End If
 

@@ -263,11 +263,9 @@ Partial Public Class frmMultiSection
             If My.Computer.Keyboard.CtrlKeyDown And e.KeyCode = Keys.V Then
                 My.Computer.Clipboard.Clear()
             Else
-                ' KeyValue carries only the key code, which is at most 254, so CByte cannot
-                ' overflow.
                 If e.KeyCode = Keys.Enter Then e.SuppressKeyPress = True Else _
                     OneLineHexDataChar_KeyDown(TextNowPositionH(0), HexDataCharCountH(0), deleteCountH(0), blnInsertModeH(0), Sec1Head,
-                    e.KeyCode, CByte(e.KeyValue))
+                    e.KeyCode, e.KeyValue)
             End If
         Else
             ' In text mode only the Unicode option is edited as hex. For the other text options,
@@ -278,7 +276,7 @@ Partial Public Class frmMultiSection
                 Else
                     If e.KeyCode = Keys.Enter Then e.SuppressKeyPress = True Else _
                         OneLineHexDataChar_KeyDown(TextNowPositionH_U(0), HexDataCharCountH_U(0), deleteCountH_U(0), blnInsertModeH_U(0), Sec1Head,
-                    e.KeyCode, CByte(e.KeyValue))
+                    e.KeyCode, e.KeyValue)
                 End If
             End If
         End If
@@ -315,7 +313,7 @@ Partial Public Class frmMultiSection
             Else
                 If e.KeyCode = Keys.Enter Then e.SuppressKeyPress = True Else _
                     OneLineHexDataChar_KeyDown(TextNowPositionC(0), HexDataCharCountC(0), deleteCountC(0), blnInsertModeC(0),
-                                               Sec1Context, e.KeyCode, CByte(e.KeyValue))
+                                               Sec1Context, e.KeyCode, e.KeyValue)
             End If
         Else
             If rbSend_U.Checked Then
@@ -324,7 +322,7 @@ Partial Public Class frmMultiSection
                 Else
                     If e.KeyCode = Keys.Enter Then e.SuppressKeyPress = True Else _
                         OneLineHexDataChar_KeyDown(TextNowPositionC_U(0), HexDataCharCountC_U(0), deleteCountC_U(0), blnInsertModeC_U(0),
-                                               Sec1Context, e.KeyCode, CByte(e.KeyValue))
+                                               Sec1Context, e.KeyCode, e.KeyValue)
                 End If
             ElseIf rbSend_A.Checked Then
                 ' Any press of the Control key sets this flag, whether or not V follows. KeyUp
@@ -414,7 +412,7 @@ Partial Public Class frmMultiSection
             Else
                 If e.KeyCode = Keys.Enter Then e.SuppressKeyPress = True Else _
                     OneLineHexDataChar_KeyDown(TextNowPositionE(0), HexDataCharCountE(0), deleteCountE(0), blnInsertModeE(0), Sec1End,
-                    e.KeyCode, CByte(e.KeyValue))
+                    e.KeyCode, e.KeyValue)
             End If
         Else
             If rbSend_U.Checked Then
@@ -423,7 +421,7 @@ Partial Public Class frmMultiSection
                 Else
                     If e.KeyCode = Keys.Enter Then e.SuppressKeyPress = True Else _
                         OneLineHexDataChar_KeyDown(TextNowPositionE_U(0), HexDataCharCountE_U(0), deleteCountE_U(0), blnInsertModeE_U(0), Sec1End,
-                    e.KeyCode, CByte(e.KeyValue))
+                    e.KeyCode, e.KeyValue)
                 End If
             End If
         End If
@@ -456,7 +454,7 @@ Partial Public Class frmMultiSection
             Else
                 If e.KeyCode = Keys.Enter Then e.SuppressKeyPress = True Else _
                     OneLineHexDataChar_KeyDown(TextNowPositionH(1), HexDataCharCountH(1), deleteCountH(1), blnInsertModeH(1), Sec2Head,
-                    e.KeyCode, CByte(e.KeyValue))
+                    e.KeyCode, e.KeyValue)
             End If
         Else
             If rbSend_U.Checked Then
@@ -465,7 +463,7 @@ Partial Public Class frmMultiSection
                 Else
                     If e.KeyCode = Keys.Enter Then e.SuppressKeyPress = True Else _
                         OneLineHexDataChar_KeyDown(TextNowPositionH_U(1), HexDataCharCountH_U(1), deleteCountH_U(1), blnInsertModeH_U(1), Sec2Head,
-                    e.KeyCode, CByte(e.KeyValue))
+                    e.KeyCode, e.KeyValue)
                 End If
             End If
         End If
