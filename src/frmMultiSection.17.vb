@@ -199,6 +199,7 @@ Partial Public Class frmMultiSection
                     ' k restarts at 0, so bData is rebuilt from index 0 for each section and each
                     ' Write carries one head, body and tail.
                     k = 0
+                    ReDim bDataSec(-1)
                     If GroupBox2.Controls(nSection).Text <> "" Then
                         bDataSec = CBinShowStr2BinA(GroupBox2.Controls(nSection).Text)
                     End If
