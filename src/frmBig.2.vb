@@ -342,6 +342,7 @@ Partial Public Class frmBig
                         If Not Input.Text = "" Then
                             'Change Universal Mode --> Real Binary Mode
                             strUMem = CUBin2Str(bData)
+                            If Not i Is Nothing Then strH = CUBin2Str(i)
                             ' The hex bytes are read as Universal text. If that text is
                             ' Traditional or Simplified, the bytes are rebuilt through MakeTMem or
                             ' MakeSMem; otherwise they go through CStr2UBinA. The locale decides

@@ -495,8 +495,22 @@ Partial Public Class frmBig
     End Sub
 
     Private Sub frmBig_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Index 23 is "Japanese (Shift-JIS)", the starting code page of the other windows too.
+        cmbUniversal.SelectedIndex = 23
+        cmbUniversal_R.SelectedIndex = 23
+        If My.Settings.AutoLoad_HE Then
+            Heads.blnAutoLoad_H = True
+            Heads.blnAddHead = My.Settings.blnAddHead
+            Heads.strHead = My.Settings.strHead
+        End If
         If My.Settings.AutoLoadMain Then
             LoadClick()
+            RSettings.cmbComnSelectedIndex2 = My.Settings.cmbCOMnSelectedIndex2
+            RSettings.cmbBaudSelectedIndex2 = My.Settings.cmbBaudSelectedIndex2
+            RSettings.cmbParitySelectedIndex2 = My.Settings.cmbParitySelectedIndex2
+            RSettings.cmbDataBitsSeletedIndex2 = My.Settings.cmbDataBitsSelectedIndex2
+            RSettings.cmbStopBitsSelectedIndex2 = My.Settings.cmbStopBitsSelectedIndex2
+            RSettings.cmbHandShakingSelectedIndex2 = My.Settings.cmbHandShakingSelectedIndex2
         End If
     End Sub
 
