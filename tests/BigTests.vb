@@ -20,10 +20,14 @@ Public Class BigTests
     End Sub
 
     <Fact>
-    Sub TypingHexInBinaryModeKeepsPairs()
+    Sub TypingHexInBinaryModeKeepsPairsInsertTogglesAndCtrlVPastesPairs()
         big.btnEdit.PerformClick()
-        TypeInto(big, big.rtxSend, "0A1B2")
+        TypeInto(big, big.rtxSend, "0A1B2", Keys.Insert)
         Assert.Equal("0A 1B 2", big.rtxSend.Text)
+        Assert.False(Field(big, "blnInsertMode"))
+        Clipboard.SetText("c0d")
+        TypeInto(big, big.rtxSend, Keys.Control Or Keys.V)
+        Assert.Equal("0A 1B 2c 0d", big.rtxSend.Text)
     End Sub
 
     <Fact>
@@ -93,7 +97,7 @@ Public Class BigTests
     End Sub
 
     <Fact>
-    Sub SaveAllThenLoadAllRestoresTheBoxItsModeAndHighlight()
+    Sub SaveAllThenAStartRestoresTheBoxItsModeHighlightHeadAndPort()
         big.rbSend_A.Checked = True
         big.rtxSend.Text = "Hello"
         big.rtxSend.Select(1, 3)
@@ -101,12 +105,24 @@ Public Class BigTests
         WhenShown(Function(f) f.Text = "Color", Sub(f) f.Close())
         big.tsColorButton.PerformClick()
         big.chkAutoLoadMain.Checked = True
+        Heads.strHead = "AA BB"
+        Heads.blnAddHead = True
+        Heads.blnAutoLoad_H = True
+        RSettings.cmbBaudSelectedIndex2 = 11
+        RSettings.cmbHandShakingSelectedIndex2 = 2
         big.btnSave.PerformClick()
         big.Close()
+        App.Settings.Reload()
+        Heads = New privateModule.HeadASettings
+        RSettings = New privateModule.RSSettings
 
         Dim again As New frmBig
         again.Show()
         Try
+            Assert.Equal("AA BB", Heads.strHead)
+            Assert.True(Heads.blnAddHead)
+            Assert.Equal(11, RSettings.cmbBaudSelectedIndex2)
+            Assert.Equal(2, RSettings.cmbHandShakingSelectedIndex2)
             Assert.Equal("Hello", again.rtxSend.Text)
             Assert.True(again.rbSend_A.Checked)
             again.rtxSend.Select(2, 1)
@@ -129,6 +145,37 @@ Public Class BigTests
     End Sub
 
     <Fact>
+    Sub ReceivedUnicodeShowsInTraditionalAndSimplified()
+        ' GBK bytes of 中国, read as Simplified into Unicode, then the Big5 bytes of 中國 as Traditional.
+        Receive(&HD6, &HD0, &HB9, &HFA)
+        ShowUnicode(Function(pick) pick.rbSimplified)
+        big.rbReceive_T.Checked = True
+        Assert.Equal("中國", big.txtReceive.Text)
+        ShowUnicode(Function(pick) pick.rdTraditional)
+        big.rbReceive_S.Checked = True
+        Assert.Equal("中国", big.txtReceive.Text)
+    End Sub
+
+    ''' <summary>Checks the receive box's Unicode button, answering the Unicode Selection dialog.</summary>
+    Private Sub ShowUnicode(choice As Func(Of frmSelect, RadioButton))
+        WhenShown(Function(f) TypeOf f Is frmSelect, Sub(f)
+                                                         choice(CType(f, frmSelect)).Checked = True
+                                                         CType(f, frmSelect).Button1.PerformClick()
+                                                     End Sub)
+        big.rbReceive_U.Checked = True
+    End Sub
+
+    <Fact>
+    Sub UniversalEncodingStartsInTheFirstCodePageOnBothSides()
+        big.rtxSend.Text = "82 A0"
+        big.rbSend_V.Checked = True
+        Assert.Equal("あ", big.rtxSend.Text)
+        Receive(&H82, &HA0)
+        big.rbReceive_V.Checked = True
+        Assert.Equal("あ", big.txtReceive.Text)
+    End Sub
+
+    <Fact>
     Sub ReceivedBytesShowInBinaryThenInAscii()
         Receive(&H48, &H69, &H21)
         Assert.Equal("48 69 21 ", big.txtReceive.Text)
@@ -148,6 +195,9 @@ Public Class BigTests
                       head.blnClear.PerformClick()
                       Assert.Equal("", Heads.strHead)
                       head.btnLoad.PerformClick()
+                      Clipboard.SetText("EE")
+                      TypeInto(head, head.txtAddHead, Keys.Control Or Keys.V)
+                      Assert.Equal("EE", head.txtAddHead.Text)
                       head.OK_Button.PerformClick()
                   End Sub)
         big.btnHE.PerformClick()

@@ -62,6 +62,17 @@ Public Class MainTests
     End Sub
 
     <Fact>
+    Sub CtrlVFromTheKeyboardPastesIntoAContextBoxAsPairs()
+        ' The box reads Ctrl from the live keyboard, so the keys come from the X server.
+        Clipboard.SetText("0a0b0c")
+        main.Activate()
+        main.Sec6Context.Focus()
+        Dim at = main.Sec6Context.PointToScreen(New Drawing.Point(5, 5))
+        Process.Start("xdotool", $"mousemove {at.X} {at.Y} key ctrl+v").WaitForExit()
+        Assert.True(Pump(Function() main.Sec6Context.Text = "0a 0b 0c"), main.Sec6Context.Text)
+    End Sub
+
+    <Fact>
     Sub ContextModeAndEncodingButtonsConvertTheContext()
         main.Sec1Context.Text = "48 69"
         main.btnContextMode.PerformClick()

@@ -47,14 +47,14 @@ Public Class SerialTests
         Assert.Equal(StopBits.Two, main.SerialPort1.StopBits)
         Assert.Equal(Handshake.RequestToSend, main.SerialPort1.Handshake)
 
+        ' Section 2 has no head: nothing goes before its context.
         main.Sec1Head.Text = "AA"
-        main.Sec1Context.Text = "01 02"
-        main.Sec1End.Text = "BB"
-        main.Sec2Head.Text = "CC"
-        main.Sec2Context.Text = "03"
+        main.Sec1Context.Text = "41 42"
+        main.Sec1End.Text = "0D"
+        main.Sec2Context.Text = "43"
         main.txtMicroSec.Text = ""
         main.btnSend.PerformClick()
-        Assert.Equal("AA 01 02 BB CC 03", FarEndReads(6))
+        Assert.Equal("AA 41 42 0D 43", FarEndReads(5))
 
         farEnd.Write(New Byte() {&H41, &H42, &H43}, 0, 3)
         Dim receive As frmDataReceive = Field(main, "frmReceive")
@@ -101,6 +101,28 @@ Public Class SerialTests
         big.btnOpen.PerformClick()
         big.Close()
         Assert.False(port.IsOpen)
+    End Sub
+
+    <Fact>
+    Sub BigContextSendsAHighlightedBoxAfterItWasShownInUnicode()
+        Dim big As New frmBig
+        big.Show()
+        big.rtxSend.Text = "11 22 0a 33 d6 d0 ce c4"
+        big.rtxSend.Select(3, 5)
+        WhenShown(Function(f) f.Text = "Color", Sub(f) f.Close())
+        big.tsColorButton.PerformClick()
+        WhenShown(Function(f) TypeOf f Is frmSelect, Sub(f)
+                                                         CType(f, frmSelect).rbSimplified.Checked = True
+                                                         CType(f, frmSelect).Button1.PerformClick()
+                                                     End Sub)
+        big.rbSend_U.Checked = True
+        Assert.Equal("11 22 0A 33 E4 B8 AD E6 96 87", big.rtxSend.Text.Trim())
+        big.btnOpen.PerformClick()
+        Dim errorBox = WhenShown(Function(f) f.GetType().Name = "MessageBoxForm", Sub(f) f.Close())
+        big.btnSend.PerformClick()
+        errorBox.Stop()
+        Assert.Equal(big.rtxSend.Text.Trim(), FarEndReads(8))
+        Assert.StartsWith("11 22 0A 33", big.rtxSend.Text)
     End Sub
 
     <Fact>

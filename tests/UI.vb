@@ -20,8 +20,11 @@ Friend Module UI
         Return False
     End Function
 
-    ''' <summary>When a visible form that fits shows (a modal dialog too), runs answer on it once.</summary>
-    Sub WhenShown(fits As Func(Of Form, Boolean), answer As Action(Of Form))
+    ''' <summary>
+    ''' When a visible form that fits shows (a modal dialog too), runs answer on it once; stopping
+    ''' the timer it gives ends the wait.
+    ''' </summary>
+    Function WhenShown(fits As Func(Of Form, Boolean), answer As Action(Of Form)) As Timer
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms
@@ -33,7 +36,8 @@ Friend Module UI
                                Next
                            End Sub
         t.Start()
-    End Sub
+        Return t
+    End Function
 
     ''' <summary>Answers the next message box with its close box; the function gives its caption.</summary>
     Function CloseMessageBox() As Func(Of String)
@@ -60,7 +64,9 @@ Friend Module UI
     ''' <summary>
     ''' Types into a box through the form's own KeyDown, KeyPress and KeyUp handlers of that box
     ''' (named box_KeyDown ...), inserting each character as the box would when KeyPress leaves it
-    ''' unhandled. A Keys value presses that key; Left and Right also move the caret.
+    ''' unhandled. A Keys value presses that key; Left and Right also move the caret, Ctrl+V pastes.
+    ''' Upper-case letters are typed with Shift held; Shift or Ctrl goes down first and keeps its bit
+    ''' in KeyValue, as Mono sends them.
     ''' </summary>
     Sub TypeInto(form As Object, box As TextBoxBase, ParamArray keysOrText() As Object)
         For Each item In keysOrText
@@ -68,15 +74,19 @@ Friend Module UI
                 Press(form, box, item, Nothing)
             Else
                 For Each c As Char In CStr(item)
-                    Press(form, box, CType(AscW(Char.ToUpper(c)), Keys), c)
+                    Press(form, box, CType(AscW(Char.ToUpper(c)), Keys) Or If(Char.IsUpper(c), Keys.Shift, Keys.None), c)
                 Next
             End If
         Next
     End Sub
 
     Private Sub Press(form As Object, box As TextBoxBase, key As Keys, c As Char?)
+        Dim modifier = key And Keys.Modifiers
+        Dim held = If(modifier = Keys.Shift, Keys.ShiftKey, Keys.ControlKey)
+        If modifier <> Keys.None Then CallPrivate(form, box.Name & "_KeyDown", box, New KeyEventArgs(held Or modifier))
         Dim down As New KeyEventArgs(key)
         CallPrivate(form, box.Name & "_KeyDown", box, down)
+        If key = (Keys.Control Or Keys.V) AndAlso Not down.SuppressKeyPress Then box.Paste()
         If key = Keys.Left Then box.SelectionStart = Math.Max(0, box.SelectionStart - 1)
         If key = Keys.Right Then box.SelectionStart += 1
         If c.HasValue AndAlso Not down.SuppressKeyPress Then
@@ -85,6 +95,7 @@ Friend Module UI
             If Not press.Handled Then box.SelectedText = c.Value
         End If
         CallPrivate(form, box.Name & "_KeyUp", box, New KeyEventArgs(key))
+        If modifier <> Keys.None Then CallPrivate(form, box.Name & "_KeyUp", box, New KeyEventArgs(held))
     End Sub
 
     ''' <summary>
