@@ -121,8 +121,8 @@ Public Class SerialTests
         Dim errorBox = WhenShown(Function(f) f.GetType().Name = "MessageBoxForm", Sub(f) f.Close())
         big.btnSend.PerformClick()
         errorBox.Stop()
+        Assert.Equal("11 22 0A 33 D6 D0 CE C4", big.rtxSend.Text.Trim())
         Assert.Equal(big.rtxSend.Text.Trim(), FarEndReads(8))
-        Assert.StartsWith("11 22 0A 33", big.rtxSend.Text)
     End Sub
 
     <Fact>
