@@ -694,11 +694,9 @@ Module privateModule
     ''' among the group's three characters: "0A " gives 2 and "0A1" gives 3.
     ''' </summary>
     Public Sub HexData_CharScanToRight(ByRef rTextObject As Object)
-        Dim iTextLength As Integer
         Dim ii As Integer
         Dim i As Integer
         Dim iBits As Integer
-        iTextLength = rTextObject.TextLength
         ii = 1
         While ii <= rTextObject.TextLength
             iBits = 0

@@ -25,7 +25,6 @@ Partial Public Class frmMultiSection
                 ' to deal with a line break.
                 e.SuppressKeyPress = True
             Else
-                ' CByte accepts only key values from 0 to 255.
                 OneLineHexDataChar_KeyDown(TextNowPositionH(17), HexDataCharCountH(17), deleteCountH(17), blnInsertModeH(17), Sec18Head, e.KeyCode, e.KeyValue)
             End If
         ElseIf rbSend_U.Checked Then
