@@ -284,6 +284,7 @@ Partial Public Class frmBig
                 End If
 
                 ' Header bytes are parsed only when the header is enabled and not empty.
+                ReDim bWantTransfA(-1)
                 If Heads.blnAddHead And Heads.strHead <> "" Then bWantTransfA = CBinShowStr2BinA(Heads.strHead)
 
                 BinShowStrMakeMem(rtxSend.Text, bData)

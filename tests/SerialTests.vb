@@ -104,6 +104,27 @@ Public Class SerialTests
     End Sub
 
     <Fact>
+    Sub BigContextWithAddHeadAndAnEmptyHeadSendsTheBoxAloneEachTime()
+        Dim big As New frmBig
+        big.Show()
+        big.btnOpen.PerformClick()
+        big.rtxSend.Text = "01 02 03"
+        WhenShown(Function(f) TypeOf f Is frmHead, Sub(f)
+                                                       CType(f, frmHead).chkAddHead.Checked = True
+                                                       CType(f, frmHead).OK_Button.PerformClick()
+                                                   End Sub)
+        big.btnHE.PerformClick()
+        Assert.True(Heads.blnAddHead)
+        Dim errorBox = CloseMessageBox()
+        big.btnSend.PerformClick()
+        Assert.Equal("01 02 03", FarEndReads(3))
+        big.btnSend.PerformClick()
+        Assert.Equal("01 02 03", FarEndReads(3))
+        Pump(Function() False, 0.3)
+        Assert.Null(errorBox())
+    End Sub
+
+    <Fact>
     Sub BigContextSendsAHighlightedBoxAfterItWasShownInUnicode()
         Dim big As New frmBig
         big.Show()
