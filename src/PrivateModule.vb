@@ -264,7 +264,7 @@ Module privateModule
     ''' </summary>
     Public Class getEncodingCode
         Private arEncodingCode() As Integer = {37, 437, 500, 708, 720, 737, 775, 850, 852, 855, 857, 858, 860, 861, 862, 863, 864, 865, 866, 869, 870, 874, 875, 932, 936, 949, 950, 1026, 1047, 1140, 1141, 1142, 1143, 1144, 1145, 1146, _
-                1147, 1148, 1149, 1200, 1250, 1251, 1252, 1253, 1254, 1255, 1256, 1257, 1258, 1361, 10000, 10001, 10002, 10003, 10004, 10005, 10006, 10007, 10008, 10010, 10017, 1021, 1029, 10079, 10081, 10082, 20000, 20001, 20002, _
+                1147, 1148, 1149, 1200, 1250, 1251, 1252, 1253, 1254, 1255, 1256, 1257, 1258, 1361, 10000, 10001, 10002, 10003, 10004, 10005, 10006, 10007, 10008, 10010, 10017, 10021, 10029, 10079, 10081, 10082, 20000, 20001, 20002, _
                 20003, 20004, 20005, 20105, 20106, 20107, 20108, 20261, 20269, 20273, 20277, 20278, 20280, 20284, 20285, 20290, 20297, 20420, 20423, 20424, 20833, 20838, 20866, 20871, 20880, 20905, 20924, 20932, 20936, 20949, 21025, 21866, 28591, 28592, 28593, 28594, 28595, _
                 28596, 28597, 28598, 28599, 28603, 28605, 29001, 38598, 50220, 50221, 50222, 50225, 50227, 51932, 51936, 51949, 52936, 54936, 57002, 57003, 57004, 57005, 57006, 57007, 57008, 57009, 57010, 57011}
         Public Function GetEncodingCode(ByVal i As Integer) As Integer
@@ -412,7 +412,7 @@ Module privateModule
                     TextNowPosition = iLineChar
                     HexDataCharCount = 2
                 Else
-                    TextNowPosition = TextNowPosition + (TextNowPosition Mod iLineChar)
+                    TextNowPosition = TextNowPosition + (iLineChar - TextNowPosition Mod iLineChar)
                     HexDataCharCount = TextNowPosition Mod 3
                 End If
                 deleteCount = 0
@@ -827,13 +827,11 @@ Module privateModule
     ''' indexes, hence the "- 1" against the 1-based Mid positions.
     ''' </summary>
     Public Sub HexDataStr_CharScanToRight(ByRef rText As String)
-        Dim iTextLength As Integer
         Dim ii As Integer
         Dim i As Integer
         Dim iBits As Integer
-        iTextLength = rText.Length
         ii = 1
-        While ii <= iTextLength
+        While ii <= rText.Length
             iBits = 0
             If ii = rText.Length Then
                 If IsNumeric("&H" & Mid(rText, ii, 1)) Then
@@ -847,16 +845,16 @@ Module privateModule
                 Next
             End If
             If iBits = 3 Then
-                rText.Insert(ii + 2 - 1, " ")
+                rText = rText.Insert(ii + 2 - 1, " ")
             ElseIf iBits = 2 Then
                 If ii + 1 = rText.Length Then
                 Else
                     If Not IsNumeric("&H" & Mid(rText, ii, 1)) Then
-                        rText.Remove(ii - 1, 1)
+                        rText = rText.Remove(ii - 1, 1)
                     ElseIf Not IsNumeric("&H" & Mid(rText, ii + 1, 1)) Then
-                        rText.Remove(ii + 1 - 1, 1)
+                        rText = rText.Remove(ii + 1 - 1, 1)
                     ElseIf Not Mid(rText, ii + 2, 1) = " " Then
-                        rText.Insert(ii + 2 - 1, " ")
+                        rText = rText.Insert(ii + 2 - 1, " ")
                     Else
                         'do nothing
                     End If
@@ -865,35 +863,35 @@ Module privateModule
                 If ii = rText.Length Then
                 ElseIf ii + 1 = rText.Length Then
                     If IsNumeric("&H" & Mid(rText, ii, 1)) Then
-                        rText.Remove(ii + 1 - 1, 1)
+                        rText = rText.Remove(ii + 1 - 1, 1)
                     ElseIf IsNumeric("&H" & Mid(rText, ii + 1, 1)) Then
-                        rText.Remove(ii - 1, 1)
+                        rText = rText.Remove(ii - 1, 1)
                     End If
                 Else
                     If IsNumeric("&H" & Mid(rText, ii, 1)) And _
                     Not IsNumeric("&H" & Mid(rText, ii + 1, 1)) And _
                     Not IsNumeric("&H" & Mid(rText, ii + 2, 1)) Then
-                        rText.Remove(ii + 1 - 1, 2)
+                        rText = rText.Remove(ii + 1 - 1, 2)
                     ElseIf Not IsNumeric("&H" & Mid(rText, ii, 1)) And _
                     IsNumeric("&H" & Mid(rText, ii + 1, 1)) And _
                     Not IsNumeric("&H" & Mid(rText, ii + 2, 1)) Then
-                        rText.Remove(ii - 1, 1)
-                        rText.Remove(ii + 2 - 1, 1)
+                        rText = rText.Remove(ii - 1, 1)
+                        rText = rText.Remove(ii + 1 - 1, 1)
                     ElseIf Not IsNumeric("&H" & Mid(rText, ii, 1)) And _
                     Not IsNumeric("&H" & Mid(rText, ii + 1, 1)) And _
                     IsNumeric("&H" & Mid(rText, ii + 2, 1)) Then
-                        rText.Remove(ii - 1, 2)
+                        rText = rText.Remove(ii - 1, 2)
                     End If
                 End If
             ElseIf iBits = 0 Then
                 If ii = rText.Length Then
-                    rText.Remove(ii - 1, 1)
+                    rText = rText.Remove(ii - 1, 1)
                 ElseIf ii + 1 = rText.Length Then
-                    rText.Remove(ii - 1, 2)
+                    rText = rText.Remove(ii - 1, 2)
                 ElseIf ii + 2 = rText.Length Then
-                    rText.Remove(ii - 1, 3)
+                    rText = rText.Remove(ii - 1, 3)
                 Else
-                    rText.Remove(ii - 1, 3)
+                    rText = rText.Remove(ii - 1, 3)
                 End If
             End If
             If Not IsNumeric("&H" & Mid(rText, ii, 1)) Or _
@@ -901,16 +899,16 @@ Module privateModule
             Not Mid(rText, ii + 2, 1) = " " Then
                 If ii <= rText.Length And ii >= rText.Length - 3 Then
                     If iBits = 3 Then
-                        rText.Insert(ii + 2 - 1, " ")
+                        rText = rText.Insert(ii + 2 - 1, " ")
                     ElseIf iBits = 2 Then
                         If ii + 1 = rText.Length Then
                         Else
                             If Not IsNumeric("&H" & Mid(rText, ii, 1)) Then
-                                rText.Remove(ii - 1, 1)
+                                rText = rText.Remove(ii - 1, 1)
                             ElseIf Not IsNumeric("&H" & Mid(rText, ii + 1, 1)) Then
-                                rText.Remove(ii + 1 - 1, 1)
+                                rText = rText.Remove(ii + 1 - 1, 1)
                             ElseIf Not Mid(rText, ii + 2, 1) = " " Then
-                                rText.Insert(ii + 2 - 1, " ")
+                                rText = rText.Insert(ii + 2 - 1, " ")
                             Else
                                 'do nothing
                             End If
@@ -919,35 +917,35 @@ Module privateModule
                         If ii = rText.Length Then
                         ElseIf ii + 1 = rText.Length Then
                             If IsNumeric("&H" & Mid(rText, ii, 1)) Then
-                                rText.Remove(ii + 1 - 1, 1)
+                                rText = rText.Remove(ii + 1 - 1, 1)
                             ElseIf IsNumeric("&H" & Mid(rText, ii + 1, 1)) Then
-                                rText.Remove(ii - 1, 1)
+                                rText = rText.Remove(ii - 1, 1)
                             End If
                         Else
                             If IsNumeric("&H" & Mid(rText, ii, 1)) And _
                             Not IsNumeric("&H" & Mid(rText, ii + 1, 1)) And _
                             Not IsNumeric("&H" & Mid(rText, ii + 2, 1)) Then
-                                rText.Remove(ii + 1 - 1, 2)
+                                rText = rText.Remove(ii + 1 - 1, 2)
                             ElseIf Not IsNumeric("&H" & Mid(rText, ii, 1)) And _
                             IsNumeric("&H" & Mid(rText, ii + 1, 1)) And _
                             Not IsNumeric("&H" & Mid(rText, ii + 2, 1)) Then
-                                rText.Remove(ii - 1, 1)
-                                rText.Remove(ii + 2 - 1, 1)
+                                rText = rText.Remove(ii - 1, 1)
+                                rText = rText.Remove(ii + 1 - 1, 1)
                             ElseIf Not IsNumeric("&H" & Mid(rText, ii, 1)) And _
                             Not IsNumeric("&H" & Mid(rText, ii + 1, 1)) And _
                             IsNumeric("&H" & Mid(rText, ii + 2, 1)) Then
-                                rText.Remove(ii - 1, 2)
+                                rText = rText.Remove(ii - 1, 2)
                             End If
                         End If
                     ElseIf iBits = 0 Then
                         If ii = rText.Length Then
-                            rText.Remove(ii - 1, 1)
+                            rText = rText.Remove(ii - 1, 1)
                         ElseIf ii + 1 = rText.Length Then
-                            rText.Remove(ii - 1, 2)
+                            rText = rText.Remove(ii - 1, 2)
                         ElseIf ii + 2 = rText.Length Then
-                            rText.Remove(ii - 1, 3)
+                            rText = rText.Remove(ii - 1, 3)
                         Else
-                            rText.Remove(ii - 1, 3)
+                            rText = rText.Remove(ii - 1, 3)
                         End If
                     End If
                     Exit While
@@ -1113,7 +1111,7 @@ Module privateModule
                 If iPosition = 0 Then
                     'At the Beginning
                     If blnASCIIInsert Then
-                        ReDim Preserve bData(bData.Length + 1)
+                        ReDim Preserve bData(bData.Length)
                         For iTemp1 = bData.Length - 1 To 1 Step -1
                             bData(iTemp1) = bData(iTemp1 - 1)
                         Next
@@ -1124,8 +1122,8 @@ Module privateModule
                 Else
                     'Not at the Beginning
                     If blnASCIIInsert Then
-                        ReDim Preserve bData(bData.Length + 1)
-                        For iTemp2 = bData.Length - 1 To iPosition - 1 Step -1
+                        ReDim Preserve bData(bData.Length)
+                        For iTemp2 = bData.Length - 1 To iPosition + 1 Step -1
                             If iTemp2 <> 0 Then
                                 bData(iTemp2) = bData(iTemp2 - 1)
                             Else
@@ -1186,9 +1184,9 @@ Module privateModule
                 'At the End
                 iTemp1 = bData.Length + bDataRevise.Length
 
-                ReDim Preserve bData(iTemp1 - 1 + 1)
+                ReDim Preserve bData(iTemp1 - 1)
                 iTemp2 = 0
-                For iTemp3 = iPosition To iTemp1 - 1
+                For iTemp3 = iTemp1 - bDataRevise.Length To iTemp1 - 1
                     bData(iTemp3) = bDataRevise(iTemp2)
                     iTemp2 += 1
                 Next
@@ -1197,10 +1195,10 @@ Module privateModule
                 If iPosition = 0 Then
                     'At the Beginning
                     If blnASCIIInsert Then
-                        iTemp1 = bData.Length + bDataRevise.Length + 1
+                        iTemp1 = bData.Length + bDataRevise.Length
                         ReDim Preserve bData(iTemp1 - 1)
-                        For iTemp2 = bData.Length - 1 To 1 Step -1
-                            bData(iTemp2) = bData(iTemp2 - 1)
+                        For iTemp2 = bData.Length - 1 To bDataRevise.Length Step -1
+                            bData(iTemp2) = bData(iTemp2 - bDataRevise.Length)
                         Next
                     Else
                         'Do nothing till refined
@@ -1696,10 +1694,10 @@ Module privateModule
         strTrace2 = ""
         If iVbStrConv = &H100 Then
             '-- Chinese T to S
-            Replace(RtfInput, "\lang1028", "\lang2052")
+            RtfInput = Replace(RtfInput, "\lang1028", "\lang2052")
         ElseIf iVbStrConv = &H200 Then
             '-- Chinese S to T
-            Replace(RtfInput, "\lang2052", "\lang1028")
+            RtfInput = Replace(RtfInput, "\lang2052", "\lang1028")
         End If
         itemp1 = InStr(RtfInput, "\lang")
         ' The header, up to and including the backslash of the first "\lang", is copied as is. i

@@ -742,7 +742,7 @@ Partial Public Class frmBig
                         If Not bData Is Nothing Then
                             Input.text = System.Text.Encoding.GetEncoding(iUniversal_T).GetString(bData)
                         End If
-                        If hSL >= 0 And blnSend Then
+                        If hSL >= 0 And blnSend And i IsNot Nothing Then
                             MakeHilight(Input, System.Text.Encoding.GetEncoding(iUniversal_T).GetString(i))
                         End If
                         OldMode = 5

@@ -386,7 +386,7 @@ Partial Public Class frmBig
         SaveFileDialog1.DefaultExt = "TXT"
         SaveFileDialog1.Filter = "Text *.txt | *.txt | Binary *.bin | *.bin"
         SaveFileDialog1.AddExtension = False
-        SaveFileDialog1.ShowDialog()
+        If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         path = SaveFileDialog1.FileName
         ' An empty file name ends the export without writing anything.
@@ -406,7 +406,7 @@ Partial Public Class frmBig
         Else
             'binary file
             Try
-                fs = New IO.FileStream(path, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+                fs = New IO.FileStream(path, IO.FileMode.Create, IO.FileAccess.Write)
                 ' If bData is Nothing, the exception is caught below and shown as a message.
                 fs.Write(bData, 0, bData.Length)
                 fs.Close()
@@ -643,7 +643,7 @@ Partial Public Class frmBig
     ''' The file's bytes replace the send box, shown in binary; typing goes on at the end.
     ''' </summary>
     Private Sub btnImport_Click(sender As Object, e As EventArgs) Handles btnImport.Click
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         ' A missing or empty path skips the import with no message.
         If Not IO.File.Exists(OpenFileDialog1.FileName) Then Exit Sub
         Try

@@ -144,6 +144,7 @@ Partial Public Class frmBig
         ' Settings are applied only while the port is closed, so an open port keeps the values it
         ' was opened with.
         If Me.SerialPort1.IsOpen = False Then
+            Try
             ' The combo index is zero-based, so index 0 gives "COM1".
             SerialPort1.PortName = "COM" & (RSettings.cmbComnSelectedIndex2 + 1)
 
@@ -253,9 +254,8 @@ Partial Public Class frmBig
                 Case 3
                     SerialPort1.Handshake = Handshake.RequestToSendXOnXOff
             End Select
-            ' Open failures, such as a missing or busy port, are shown in a box, and the button
-            ' colours change only on success.
-            Try
+            ' Open failures, such as a missing or busy port or a setting the port refuses, are
+            ' shown in a box, and the button colours change only on success.
                 SerialPort1.Open()
                 btnOpen.BackColor = Color.OrangeRed
                 btnClose.BackColor = nbc
@@ -497,14 +497,14 @@ Partial Public Class frmBig
                     ' reported, and the block is still stored with its header. Unchecked, a
                     ' matching header is stripped silently.
                     If chkShowIt.Checked = True Then
-                        If Heads.blnAddHead = True Then
+                        If Heads.blnAddHead = True And Heads.strHead <> "" Then
                             Dim rTest() As Byte = CBinShowStr2BinA(Heads.strHead)
                             Dim rTestAK As Integer = rTest.Length
                             '0 1 2 3 4 5 6 7 8 9
                             'H T T P 1 . 1
                             'H T T P 1 . 1 W O R L D s
                             For K_ As Integer = 0 To rTestAK - 1 Step 1
-                                If rTest(K_) = rBufferDByte(K_) Then
+                                If K_ < rBufferDByte.Length AndAlso rTest(K_) = rBufferDByte(K_) Then
                                 Else
                                     MsgBox("Receive Head Not Match!", MsgBoxStyle.Exclamation, "Receiving...")
                                     Exit For
@@ -514,13 +514,13 @@ Partial Public Class frmBig
 
                         End If ' If Heads.blnAddHead = True Then
                     Else ' If chkShowIt.Checked = True Then
-                        If Heads.blnAddHead = True Then
+                        If Heads.blnAddHead = True And Heads.strHead <> "" Then
                             Dim rTest() As Byte = CBinShowStr2BinA(Heads.strHead)
                             Dim rTestAK As Integer = rTest.Length
 
 
                             For K_ As Integer = 0 To rTestAK - 1 Step 1
-                                If rTest(K_) = rBufferDByte(K_) Then
+                                If K_ < rBufferDByte.Length AndAlso rTest(K_) = rBufferDByte(K_) Then
                                 Else
                                     blnBackTail = True
                                     Exit For
@@ -693,13 +693,16 @@ Partial Public Class frmBig
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub SafeReceive()
-        ' BytesToRead is read once, and exactly that many bytes are read. With zero the array is
-        ' empty, and AppendSafeReceive then drops it without invoking.
-        Dim byteCNT As Integer = Me.SerialPort1.BytesToRead
+        ' BytesToRead is read once, and the bytes that Read gives are kept. With zero the array is
+        ' empty, and AppendSafeReceive then drops it without invoking. One reader thread at a
+        ' time reads and appends, so blocks keep their order.
+        SyncLock SerialPort1
+            Dim byteCNT As Integer = Me.SerialPort1.BytesToRead
 
-        ReDim bData_Buffer(byteCNT - 1)
-        SerialPort1.Read(bData_Buffer, 0, byteCNT)
-        AppendSafeReceive(bData_Buffer)
+            ReDim bData_Buffer(byteCNT - 1)
+            ReDim Preserve bData_Buffer(SerialPort1.Read(bData_Buffer, 0, byteCNT) - 1)
+            AppendSafeReceive(bData_Buffer)
+        End SyncLock
     End Sub
     ''' <summary>
     ''' Before Using SafeReceive ,Must Call ChangeRVMode() turn from Mode V to Mode U.

@@ -15,6 +15,7 @@ Public Class frmDataReceive
         ' ReDim to -1 leaves a zero-length array, not Nothing. The checksum then shows "00" and
         ' the Binary handler still runs.
         ReDim pReceive.RbData(-1)
+        bData_V = Nothing
     End Sub
 
     Private Sub rbReceive_A_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbReceive_A.CheckedChanged
@@ -63,9 +64,8 @@ Public Class frmDataReceive
 
     Private Sub cmbUniversal_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbUniversal.SelectedIndexChanged
         iUniversal = iEncodingCode.GetEncodingCode(cmbUniversal.SelectedIndex)
-        ' The combo redraws only once the V button has been chosen. blnUniversal is never cleared
-        ' in this form.
-        If blnUniversal Then
+        ' The combo redraws only while the V button is checked.
+        If rbReceive_V.Checked Then
             ShowModeConvertor(txtReceive, "V", pReceive.RbData, True, pReceive.rOldMode)
         End If
     End Sub
@@ -407,17 +407,14 @@ Public Class frmDataReceive
                         Input.ImeMode = Windows.Forms.ImeMode.Disable
                     Case "T"
                         If Input.Text <> "" Then
-                            ' Traditional and Simplified text come back from String_T and
-                            ' String_S, not from bData. They hold the text last shown in modes 3
-                            ' and 4; if that mode was never left with text, the box gets Nothing.
-                            Input.text = String_T
+                            Input.text = CBinA2TStr(bData)
                             MakeTMem(Input.Text, bData)
                         End If
                         OldMode = 3
                         Input.ImeMode = Windows.Forms.ImeMode.NoControl
                     Case "S"
                         If Input.Text <> "" Then
-                            Input.text = String_S
+                            Input.text = CBinA2SStr(bData)
                             MakeSMem(Input.Text, bData)
                         End If
                         OldMode = 4

@@ -123,5 +123,6 @@ Public Class frmHead
     Private Sub btnLoad_Click(sender As Object, e As EventArgs) Handles btnLoad.Click
         Heads.blnAddHead = My.Settings.blnAddHead
         Heads.strHead = My.Settings.strHead
+        frmHead_Load(sender, e)
     End Sub
 End Class

@@ -80,6 +80,7 @@ Partial Public Class frmMultiSection
             End If
         ElseIf rbSend_A.Checked Then
             If blnCACtrlV(8) Then
+                blnCACtrlV(8) = False
                 ' Pasted text is merged into bData9 first. The detection below then replaces
                 ' bData9 from the whole field text.
                 MakeACtrlVMem(Sec9Context, Sec9Context.SelectionStart, blnInsertModeC(8), bData9, blnASCIIMemEstablish(8))
@@ -255,6 +256,7 @@ Partial Public Class frmMultiSection
             End If
         ElseIf rbSend_A.Checked Then
             If blnCACtrlV(9) Then
+                blnCACtrlV(9) = False
                 MakeACtrlVMem(Sec10Context, Sec10Context.SelectionStart, blnInsertModeC(9), bData10, blnASCIIMemEstablish(9))
 
                 ' Same encoding order as section 9: Traditional, Simplified, ASCII, then Unicode.

@@ -205,6 +205,7 @@ Partial Public Class frmMultiSection
         ' checks changes the chosen encoding.
         If rbSend_A.Checked Then '这里只对粘贴进行处理，粘贴后重建MEM，再认定编码。
             If blnCACtrlV(10) Then
+                blnCACtrlV(10) = False
                 ' The byte store is rebuilt from the pasted text before the encoding tests run,
                 ' and one of them then overwrites bData11.
                 MakeACtrlVMem(Sec11Context, Sec11Context.SelectionStart, blnInsertModeC(10), bData11, blnASCIIMemEstablish(10))
@@ -434,6 +435,7 @@ Partial Public Class frmMultiSection
         '
         If rbSend_A.Checked Then '这里只对粘贴进行处理，粘贴后重建MEM，再认定编码。
             If blnCACtrlV(11) Then
+                blnCACtrlV(11) = False
                 MakeACtrlVMem(Sec12Context, Sec12Context.SelectionStart, blnInsertModeC(11), bData12, blnASCIIMemEstablish(11))
                 ' This uses the same detection order as Sec11Context: Traditional, Simplified,
                 ' ASCII, then the Unicode fallback. The first match decides both bData12 and the

@@ -168,8 +168,8 @@ Partial Public Class frmMultiSection
 
             End If
         ElseIf rbSend_A.Checked Then
-            ' This handler does not reset blnCACtrlV.
             If blnCACtrlV(12) Then
+                blnCACtrlV(12) = False
                 MakeACtrlVMem(Sec13Context, Sec13Context.SelectionStart, blnInsertModeC(12), bData13, blnASCIIMemEstablish(12))
                 ' The encoding is chosen by testing traditional, then simplified, then ASCII, with
                 ' Unicode as the fallback. The first test that accepts the bytes wins, so text

@@ -40,6 +40,7 @@ Partial Public Class frmMultiSection
             End If
         ElseIf rbSend_A.Checked Then
             If blnCACtrlV(13) Then
+                blnCACtrlV(13) = False
                 MakeACtrlVMem(Sec14Context, Sec14Context.SelectionStart, blnInsertModeC(13), bData14, blnASCIIMemEstablish(13))
                 ' The tests run in this order and the first match decides, so text that passes
                 ' more than one test is taken as the earlier encoding. A result of ASCII leaves
@@ -218,6 +219,7 @@ Partial Public Class frmMultiSection
             End If
         ElseIf rbSend_A.Checked Then
             If blnCACtrlV(14) Then
+                blnCACtrlV(14) = False
                 ' By KeyUp the pasted text is already in the box, so the data is rebuilt from its
                 ' current text and caret position.
                 MakeACtrlVMem(Sec15Context, Sec15Context.SelectionStart, blnInsertModeC(14), bData15, blnASCIIMemEstablish(14))

@@ -92,6 +92,7 @@ Partial Public Class frmMultiSection
                 End If
             ElseIf rbSend_A.Checked Then
                 If blnCACtrlV(15) Then
+                    blnCACtrlV(15) = False
                     Call MakeACtrlVMem(Sec16Context, Sec16Context.SelectionStart, blnInsertModeC(15), bData16, blnASCIIMemEstablish(15))
                     ' Detection order matters here: the first test that accepts the text wins.
                     ' Traditional is tried before simplified, then ASCII, and text none of them
@@ -302,6 +303,7 @@ Partial Public Class frmMultiSection
                 End If
             ElseIf rbSend_A.Checked Then
                 If blnCACtrlV(16) Then
+                    blnCACtrlV(16) = False
                     Call MakeACtrlVMem(Sec17Context, Sec17Context.SelectionStart, blnInsertModeC(16), bData17, blnASCIIMemEstablish(16))
                     ' Same detection order as row 16: traditional, simplified, ASCII, then Unicode
                     ' as the fallback. The matching converter's bytes replace bData17.

@@ -129,6 +129,7 @@ Partial Public Class frmMultiSection
             End If
         ElseIf rbSend_A.Checked Then
             If blnCACtrlV(17) Then
+                blnCACtrlV(17) = False
                 ' SelectionStart here is the caret after the paste, at the end of the pasted text.
                 MakeACtrlVMem(Sec18Context, Sec18Context.SelectionStart, blnInsertModeC(17), bData18, blnASCIIMemEstablish(17))
                 ' Order matters: traditional is tested first, then simplified, then ASCII, and
@@ -297,6 +298,7 @@ Partial Public Class frmMultiSection
             End If
         ElseIf rbSend_A.Checked Then
             If blnCACtrlV(18) Then
+                blnCACtrlV(18) = False
                 MakeACtrlVMem(Sec19Context, Sec19Context.SelectionStart, blnInsertModeC(18), bData19, blnASCIIMemEstablish(18))
                 ' Same detection order as section 18: traditional, then simplified, then ASCII,
                 ' then Unicode, with bData19 rebuilt from the whole text.

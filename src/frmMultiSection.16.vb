@@ -171,6 +171,7 @@ Partial Public Class frmMultiSection
             End If
         ElseIf rbSend_A.Checked Then
             If blnCACtrlV(19) Then
+                blnCACtrlV(19) = False
                 MakeACtrlVMem(Me.Sec20Context, CType(Me.Sec20Context.SelectionStart, Integer), blnInsertModeC(19), bData20, blnASCIIMemEstablish(19))
                 ' The order of tests matters: Traditional, then Simplified, then ASCII, then
                 ' Unicode. The first match wins, so text passing the Traditional test is never

@@ -74,7 +74,7 @@ Partial Public Class frmMultiSection
                     HexData_CharPasteUp(TextNowPositionC_U(22), HexDataCharCountC_U(22), blnInsertModeC_U(22), Sec23Context)
                     blnCUBCtrlV(22) = False
                 Else
-                    HexDataChar_KeyUp(Sec23Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(22), HexDataCharCountC_U(22), blnInsertModeC_U(22), blnNeedInsertSpaceBehind_U(1, 22), blnNeedInsertSpaceBefore(1, 22), blnInsertNum)
+                    HexDataChar_KeyUp(Sec23Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(22), HexDataCharCountC_U(22), blnInsertModeC_U(22), blnNeedInsertSpaceBehind_U(1, 22), blnNeedInsertSpaceBefore_U(1, 22), blnInsertNum)
                     If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle = True Then
                         HexData_CharScanToRight(Sec23Context)
                     End If
@@ -83,6 +83,7 @@ Partial Public Class frmMultiSection
             End If
             If rbSend_A.Checked = True Then
                 If blnCACtrlV(22) = True Then
+                    blnCACtrlV(22) = False
                     MakeACtrlVMem(Sec23Context, Sec23Context.SelectionStart, blnInsertModeC(22), bData23, blnASCIIMemEstablish(22))
                     ' The first test that passes decides the bytes kept in bData23 and which send
                     ' mode is selected. The order is Traditional, then Simplified, then ASCII
@@ -172,20 +173,18 @@ Partial Public Class frmMultiSection
         Dim j As Integer
         Dim k As Integer
         If SerialPort1.IsOpen = True Then
-            ' Scans the body boxes at indexes 25, 28, ... 91 and stops at the first empty one,
-            ' then moves i back one section. If none is empty, i ends at 94 after the loop.
+            ' Scans the body boxes at indexes 25, 28, ... 91 and stops at the first empty one; if
+            ' none is empty, i ends at 94 after the loop. Either way i then moves back one section.
             For i = 25 To 91 Step 3
                 If GroupBox2.Controls(i).Text = "" Then
                     bl = True
                     Exit For
                 End If
             Next
-            If bl = True Then i = i - 3
-            ' CInt throws on text that is not a number. The value becomes Timer1.Interval in
-            ' milliseconds, and 0 means no delay.
-            If txtMicroSec.Text <> "" Then
-                iMicroSec = CInt(txtMicroSec.Text)
-            Else
+            i = i - 3
+            ' The value becomes Timer1.Interval in milliseconds. 0, and text that is not a whole
+            ' number of 0 or more, mean no delay.
+            If Not Integer.TryParse(txtMicroSec.Text, iMicroSec) OrElse iMicroSec < 0 Then
                 iMicroSec = 0
             End If
             If blnBinaryContex = False Then
@@ -361,12 +360,15 @@ Partial Public Class frmMultiSection
     End Sub
 
     Private Sub SafeReceive()
-        ' Reads only what is buffered at this moment. With nothing buffered the array is empty and
-        ' a zero-length read is made.
-        Dim nBytes As Integer = SerialPort1.BytesToRead
-        Dim buffer(nBytes - 1) As Byte 'setup array large enough'
-        SerialPort1.Read(buffer, 0, nBytes)
-        AppendSafeReceive(buffer)
+        ' Reads only what is buffered at this moment, and keeps the bytes that Read gives. With
+        ' nothing buffered the array is empty and a zero-length read is made. One reader thread at
+        ' a time reads and appends, so blocks keep their order.
+        SyncLock SerialPort1
+            Dim nBytes As Integer = SerialPort1.BytesToRead
+            Dim buffer(nBytes - 1) As Byte 'setup array large enough'
+            ReDim Preserve buffer(SerialPort1.Read(buffer, 0, nBytes) - 1)
+            AppendSafeReceive(buffer)
+        End SyncLock
     End Sub
 
     ''' <summary>
@@ -394,6 +396,7 @@ Partial Public Class frmMultiSection
         ' Settings are applied only while the port is closed. An index with no Case leaves that
         ' property as it was.
         If Not SerialPort1.IsOpen Then
+            Try
             ' Index 0 is COM1.
             SerialPort1.PortName = "COM" & CStr(RSettings.cmbComnSelectedIndex + 1)
             Select Case RSettings.cmbBaudSelectedIndex
@@ -484,10 +487,9 @@ Partial Public Class frmMultiSection
                 Case 3
                     SerialPort1.Handshake = IO.Ports.Handshake.RequestToSendXOnXOff
             End Select
-            Try
                 SerialPort1.Open()
-                ' OrangeRed marks the button that matches the port's current state. If Open
-                ' throws, the colors stay unchanged and the message is shown.
+                ' OrangeRed marks the button that matches the port's current state. If Open or a
+                ' setting throws, the colors stay unchanged and the message is shown.
                 btnOpen.BackColor = Color.OrangeRed
                 btnClose.BackColor = nbc
             Catch ex As Exception

@@ -19,13 +19,13 @@ Partial Public Class frmMultiSection
     Private Sub btnImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImport.Click
         Dim strImportFilePath As String
         Dim i As Integer
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         strImportFilePath = OpenFileDialog1.FileName
         ' A missing or empty path skips the import with no message.
         If System.IO.File.Exists(strImportFilePath) Then
             Try
                 Dim bSendData() As Byte
-                Dim myFileStream As System.IO.FileStream = New System.IO.FileStream(strImportFilePath, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+                Using myFileStream As System.IO.FileStream = New System.IO.FileStream(strImportFilePath, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                 Dim myBinaryReader As System.IO.BinaryReader = New System.IO.BinaryReader(CType(myFileStream, System.IO.Stream))
                 ' The array is sized to the file length. An empty file gives an empty array and
                 ' the read loop does not run. A length above Integer range makes CInt throw, and
@@ -34,6 +34,7 @@ Partial Public Class frmMultiSection
                 For i = 0 To CInt(myFileStream.Length - 1)
                     bSendData(i) = myBinaryReader.ReadByte()
                 Next
+                End Using
                 ' Finds the checked section button in GroupBox3. If none is checked, i leaves the
                 ' loop as 24.
                 For i = 0 To 23

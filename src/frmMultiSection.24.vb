@@ -180,7 +180,7 @@ Partial Public Class frmMultiSection
                             OldMode = 4
                             Input.ImeMode = Windows.Forms.ImeMode.NoControl
                         Case "V"
-                            If Input.text <> "" Then strGData = CUBin2Str(bData) : iUniversal = iEncodingCode.GetEncodingCode(cmbUniversalM.SelectedIndex) : Input.text = System.Text.Encoding.GetEncoding(iUniversal).GetString(bData) : MakeVMem(strGData, bData, iUniversal)
+                            If Input.text <> "" Then strGData = CUBin2Str(bData) : iUniversal = iEncodingCode.GetEncodingCode(cmbUniversalM.SelectedIndex) : MakeVMem(strGData, bData, iUniversal) : Input.text = System.Text.Encoding.GetEncoding(iUniversal).GetString(bData)
                             OldMode = 5
                             Input.ImeMode = Windows.Forms.ImeMode.NoControl
                     End Select

@@ -319,6 +319,7 @@ Partial Public Class frmMultiSection
                 For knts = 0 To tVByte1.Length - 1 Step 1
                     tVbyte(iXLen + knts) = tVByte1(knts)
                 Next
+                iXLen = tVbyte.Length
             End If
             j = j - 3
         Next

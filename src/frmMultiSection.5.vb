@@ -373,6 +373,7 @@ Partial Public Class frmMultiSection
             End If
         ElseIf rbSend_A.Checked Then
             If blnCACtrlV(0) Then
+                blnCACtrlV(0) = False
                 ' After a paste the text is tested as Traditional, then Simplified, then ASCII,
                 ' and otherwise treated as Unicode. The first match wins, so reordering the tests
                 ' changes the encoding bData1 gets for any text that more than one test accepts.

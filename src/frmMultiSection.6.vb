@@ -105,6 +105,7 @@ Partial Public Class frmMultiSection
             End If
         ElseIf rbSend_A.Checked Then
             If blnCACtrlV(1) Then
+                blnCACtrlV(1) = False
                 ' MakeACtrlVMem runs first, and then bData2 is overwritten by whichever encoding
                 ' matches. The first match wins, in this order: traditional, simplified, ASCII,
                 ' and Unicode as the fallback. Each converter is called twice, once for the test
@@ -276,6 +277,7 @@ Partial Public Class frmMultiSection
             End If
         ElseIf rbSend_A.Checked Then
             If blnCACtrlV(2) Then
+                blnCACtrlV(2) = False
                 ' Same classification order as section 2. The result goes into bData3 and may
                 ' switch the mode radio.
                 MakeACtrlVMem(Sec3Context, Sec3Context.SelectionStart, blnInsertModeC(2), bData3, blnASCIIMemEstablish(2))

@@ -31,14 +31,13 @@ Partial Public Class frmMultiSection
 
 
         If blnBinaryContex = True Then
-            ' Ctrl+V is taken over here: this box's CZero slot is zeroed and the section's paste
-            ' flag is raised for the KeyUp handler.
+            ' Ctrl+V is taken over here: this box's CZero slot is zeroed and, as in every head and
+            ' end box, nothing is pasted.
             If My.Computer.Keyboard.CtrlKeyDown = True And e.KeyCode = Keys.V Then
                 ' CZero has one slot per box: 6, 7 and 8 for the section 4 head, content and end,
                 ' then 9 and 10 for the section 5 head and content.
                 CZero(6) = 0
                 'CUMode No.6 CTRL+V按下，转入按字符复制模式 CZero=0
-                blnCUBCtrlV(3) = True
 
                 ' This empties the clipboard for the whole system, not just for this box, so
                 ' whatever was copied is gone for other programs too.
@@ -57,7 +56,6 @@ Partial Public Class frmMultiSection
                 If My.Computer.Keyboard.CtrlKeyDown = True And e.KeyCode = Keys.V Then
                     CZero(6) = 0
                     'CUMode No.6 CTRL+V按下，转入按字符复制模式 CZero=0
-                    blnCUBCtrlV(3) = True
 
                     My.Computer.Clipboard.Clear()
                 ElseIf e.KeyCode = Keys.Enter Then
@@ -114,7 +112,6 @@ Partial Public Class frmMultiSection
                 'CUMode No.7 CTRL+V按下，转入按字符复制模式 CZero=0
                 blnCUBCtrlV(3) = True
 
-                My.Computer.Clipboard.Clear()
             ElseIf e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
             Else
@@ -129,7 +126,6 @@ Partial Public Class frmMultiSection
                     'CUMode No.7 CTRL+V按下，转入按字符复制模式 CZero=0
                     blnCUBCtrlV(3) = True
 
-                    My.Computer.Clipboard.Clear()
                 ElseIf e.KeyCode = Keys.Enter Then
                     e.SuppressKeyPress = True
                 Else
@@ -198,6 +194,7 @@ Partial Public Class frmMultiSection
                 ' MakeACtrlVMem runs first; then the whole box text is encoded again to choose the
                 ' send format.
                 If blnCACtrlV(3) = True Then
+                    blnCACtrlV(3) = False
                     MakeACtrlVMem(Sec4Context, Sec4Context.SelectionStart, blnInsertModeC(3), bData4, blnASCIIMemEstablish(3))
                     ' The first match wins, tried in the order traditional, simplified, ASCII,
                     ' with Unicode as the fallback. Checking rbSend_T, rbSend_S or rbSend_U
@@ -215,13 +212,11 @@ Partial Public Class frmMultiSection
     Private Sub Sec4End_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Sec4End.KeyDown
 
         If blnBinaryContex = True Then
-            ' This is the same paste takeover as in the head box, using CZero slot 8 and the
-            ' section 4 paste flag.
+            ' This is the same paste takeover as in the head box, using CZero slot 8.
             If My.Computer.Keyboard.CtrlKeyDown = True And e.KeyCode = Keys.V Then
                 ' 粘贴
                 CZero(8) = 0
                 'CUMode No.8 CTRL+V按下，转入按字符复制模式 CZero=0
-                blnCUBCtrlV(3) = True
 
                 My.Computer.Clipboard.Clear()
             ElseIf e.KeyCode = Keys.Enter Then
@@ -235,7 +230,6 @@ Partial Public Class frmMultiSection
                     ' 粘贴
                     CZero(8) = 0
                     'CUMode No.8 CTRL+V按下，转入按字符复制模式 CZero=0
-                    blnCUBCtrlV(3) = True
 
                     My.Computer.Clipboard.Clear()
                 ElseIf e.KeyCode = Keys.Enter Then
@@ -287,7 +281,6 @@ Partial Public Class frmMultiSection
                 ' 粘贴
                 CZero(9) = 0
                 'CUMode No.10 CTRL+V按下，转入按字符复制模式CZero=0
-                blnCUBCtrlV(4) = True
 
                 My.Computer.Clipboard.Clear()
 
@@ -303,7 +296,6 @@ Partial Public Class frmMultiSection
                     ' 粘贴
                     CZero(9) = 0
                     'CUMode No.10 CTRL+V按下，转入按字符复制模式CZero=0
-                    blnCUBCtrlV(4) = True
 
                     My.Computer.Clipboard.Clear()
 
@@ -365,7 +357,6 @@ Partial Public Class frmMultiSection
                 'CUMode No.11 CTRL+V按下，转入按字符复制模式CZero=0
                 blnCUBCtrlV(4) = True
 
-                My.Computer.Clipboard.Clear()
 
             ElseIf e.KeyCode = Keys.Enter Then
 
@@ -381,7 +372,6 @@ Partial Public Class frmMultiSection
                     'CUMode No.11 CTRL+V按下，转入按字符复制模式CZero=0
                     blnCUBCtrlV(4) = True
 
-                    My.Computer.Clipboard.Clear()
 
                 Else
                     ' In Unicode mode there is no separate Enter branch here, so Enter goes to
@@ -455,6 +445,7 @@ Partial Public Class frmMultiSection
                 End If
             ElseIf rbSend_A.Checked Then
                 If blnCACtrlV(4) = True Then
+                    blnCACtrlV(4) = False
                     MakeACtrlVMem(Sec5Context, Sec5Context.SelectionStart, blnInsertModeC(4), bData5, blnASCIIMemEstablish(4))
 
                     ' This is the same format choice as in section 4, stored into bData5.

@@ -215,6 +215,7 @@ Partial Public Class frmMultiSection
             End If
         ElseIf Me.rbSend_A.Checked = True Then  '以下对Ctrl+V后的粘贴内容进行处理，根据编码格式自动判断类型
             If Me.blnCACtrlV(5) = True Then
+                Me.blnCACtrlV(5) = False
                 ' The memory built here is overwritten by whichever encoding case below matches.
                 MakeACtrlVMem(Sec6Context, Sec6Context.SelectionStart, Me.blnInsertModeC(5), bData6, Me.blnASCIIMemEstablish(5))
                 ' Select Case True takes the first case that evaluates True. The order is

@@ -45,6 +45,7 @@ Partial Public Class frmMultiSection
             ElseIf rbSend_A.Checked Then
 
                 If blnCACtrlV(6) Then
+                    blnCACtrlV(6) = False
                     MakeACtrlVMem(Sec7Context, Sec7Context.SelectionStart, blnInsertModeC(6), bData7, blnASCIIMemEstablish(6))
                     ' The detection order is the same as for section 8. The first match wins and
                     ' selects its send mode, except ASCII, which keeps rbSend_A checked.
@@ -181,8 +182,7 @@ Partial Public Class frmMultiSection
     End Sub
 
     ''' <summary>
-    ''' In Unicode mode the position and count come from the _U arrays, but the append-space flag
-    ''' passed is blnHasNeedAppendSpaceH(7).
+    ''' In Unicode mode the position, count and append-space flag come from the _U arrays.
     ''' </summary>
     Private Sub Sec8Head_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Sec8Head.KeyPress
         If blnBinaryContex Then
@@ -191,7 +191,7 @@ Partial Public Class frmMultiSection
         Else
 
             If rbSend_U.Checked Then
-                HexDataChar_KeyPress(Sec8Head, e, TextNowPositionH_U(7), HexDataCharCountH_U(7), blnHasNeedAppendSpaceH(7))
+                HexDataChar_KeyPress(Sec8Head, e, TextNowPositionH_U(7), HexDataCharCountH_U(7), blnHasNeedAppendSpaceH_U(7))
             End If
         End If
     End Sub
@@ -281,7 +281,7 @@ Partial Public Class frmMultiSection
             ElseIf rbSend_A.Checked Then
                 ' KeyPress fires before the TextBox inserts e.KeyChar, so SelectionStart still
                 ' marks the caret before the new character.
-                MakeOneAMem(Sec8Context, e.KeyChar, Sec8Context.SelectionStart + 1, blnInsertModeC(7), bData8, blnASCIIMemEstablish(7))
+                MakeOneAMem(Sec8Context, e.KeyChar, Sec8Context.SelectionStart, blnInsertModeC(7), bData8, blnASCIIMemEstablish(7))
             End If
         End If
     End Sub
@@ -325,6 +325,7 @@ Partial Public Class frmMultiSection
             ElseIf rbSend_A.Checked Then
 
                 If blnCACtrlV(7) Then
+                    blnCACtrlV(7) = False
                     ' bData8 is built from the paste here, then replaced in every branch below by
                     ' a full re-encoding of the field's text.
                     MakeACtrlVMem(Sec8Context, Sec8Context.SelectionStart, blnInsertModeC(7), bData8, blnASCIIMemEstablish(7))

@@ -29,6 +29,7 @@ Partial Public Class frmMultiSection
             End If
         ElseIf rbSend_A.Checked Then
             If blnCACtrlV(20) = True Then
+                blnCACtrlV(20) = False
                 Call MakeACtrlVMem(Sec21Context, Sec21Context.SelectionStart, blnInsertModeC(20), bData21, blnASCIIMemEstablish(20))
                 Dim bCA1 As Byte()
                 bCA1 = CStr2TBinA(Sec21Context.Text)
@@ -214,6 +215,7 @@ Partial Public Class frmMultiSection
             End If
         ElseIf rbSend_A.Checked Then
             If blnCACtrlV(21) = True Then
+                blnCACtrlV(21) = False
                 ' The byte record is rebuilt for the pasted text before the detection below
                 ' replaces bData22.
                 Call MakeACtrlVMem(Sec22Context, Sec22Context.SelectionStart, blnInsertModeC(21), bData22, blnASCIIMemEstablish(21))

@@ -79,21 +79,71 @@ Public Class BigTests
     End Sub
 
     <Fact>
-    Sub ImportShowsTheFilesBytesAndExportWritesThem()
-        Dim source = IO.Path.GetTempFileName()
-        Dim target = IO.Path.GetTempFileName() & ".bin"
+    Sub ImportShowsTheFilesBytesAndExportWritesThemOverALongerFile()
+        Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
+        Dim source = IO.Path.Combine(folder, "in.bin")
+        Dim target = IO.Path.Combine(folder, "out.bin")
         IO.File.WriteAllBytes(source, New Byte() {0, &H7F, &HFF})
+        IO.File.WriteAllBytes(target, New Byte() {9, 9, 9, 9, 9})
         big.rbSend_A.Checked = True
         big.OpenFileDialog1.FileName = source
-        WhenShown(Function(f) f.Text = "Open", Sub(f) f.Close())
+        AcceptFileDialog()
         big.btnImport.PerformClick()
         Assert.True(big.rbSend_B.Checked)
         Assert.Equal("00 7F FF ", big.rtxSend.Text)
 
         big.SaveFileDialog1.FileName = target
-        WhenShown(Function(f) f.Text = "Save As", Sub(f) f.Close())
+        big.SaveFileDialog1.OverwritePrompt = False
+        AcceptFileDialog()
         big.btnExport.PerformClick()
         Assert.Equal(New Byte() {0, &H7F, &HFF}, IO.File.ReadAllBytes(target))
+
+        ' Cancel in either dialog leaves the box and the file as they are.
+        big.rtxSend.Text = "01 "
+        WhenShown(Function(f) f.Text = "Open", Sub(f) f.Close())
+        big.btnImport.PerformClick()
+        Assert.Equal("01 ", big.rtxSend.Text)
+        IO.File.WriteAllBytes(target, New Byte() {5})
+        WhenShown(Function(f) f.Text = "Save As", Sub(f) f.Close())
+        big.btnExport.PerformClick()
+        Assert.Equal(New Byte() {5}, IO.File.ReadAllBytes(target))
+    End Sub
+
+    <Fact>
+    Sub AsciiTypingAndPastingKeepTheBytesInStep()
+        big.rbSend_A.Checked = True
+        big.btnEdit.PerformClick()
+        TypeInto(big, big.rtxSend, "Hi", Keys.Left, "X")
+        big.rtxSend.SelectionStart = 0
+        TypeInto(big, big.rtxSend, "!")
+        big.rtxSend.SelectionStart = big.rtxSend.TextLength
+        Clipboard.SetText("ab")
+        TypeInto(big, big.rtxSend, Keys.Control Or Keys.V)
+        Assert.Equal("!HXiab", big.rtxSend.Text)
+        big.rbSend_B.Checked = True
+        Assert.Equal("21 48 58 69 61 62 ", big.rtxSend.Text)
+    End Sub
+
+    <Fact>
+    Sub CodePageChangeOnAnEmptyVariantBoxKeepsItEmpty()
+        big.rbSend_V.Checked = True
+        big.cmbUniversal.SelectedIndex = 0
+        Assert.Equal("", big.rtxSend.Text)
+    End Sub
+
+    <Fact>
+    Sub ReceivedBlocksShorterThanTheHeadOrWithAnEmptyHeadAreKept()
+        Heads.blnAddHead = True
+        Heads.strHead = "AA BB CC"
+        Receive(&HAA)
+        Assert.Equal("AA ", big.txtReceive.Text)
+        big.chkShowIt.Checked = True
+        CloseMessageBox()
+        Receive(&HAA, &HBB)
+        Assert.Equal("AA AA BB ", big.txtReceive.Text)
+        Heads.strHead = ""
+        Receive(1)
+        Assert.Equal("AA AA BB 01 ", big.txtReceive.Text)
     End Sub
 
     <Fact>
@@ -195,9 +245,12 @@ Public Class BigTests
                       head.blnClear.PerformClick()
                       Assert.Equal("", Heads.strHead)
                       head.btnLoad.PerformClick()
+                      Assert.Equal("AA CD BB", head.txtAddHead.Text)
+                      Assert.True(head.chkAddHead.Checked)
+                      head.txtAddHead.SelectionStart = head.txtAddHead.TextLength
                       Clipboard.SetText("EE")
                       TypeInto(head, head.txtAddHead, Keys.Control Or Keys.V)
-                      Assert.Equal("EE", head.txtAddHead.Text)
+                      Assert.Equal("AA CD BBEE", head.txtAddHead.Text)
                       head.OK_Button.PerformClick()
                   End Sub)
         big.btnHE.PerformClick()

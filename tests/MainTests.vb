@@ -56,20 +56,59 @@ Public Class MainTests
         Assert.Equal(New Byte() {1, 2}, Field(main, "bData1"))
 
         main.btnContextMode.PerformClick()
-        TypeInto(main, main.Sec2Context, "Hi")
-        Assert.Equal("Hi", main.Sec2Context.Text)
-        Assert.Equal(New Byte() {&H48, &H69}, Field(main, "bData2"))
+        TypeInto(main, main.Sec2Context, "Hi", Keys.Left, "X")
+        Assert.Equal("HXi", main.Sec2Context.Text)
+        Assert.Equal(New Byte() {&H48, &H58, &H69}, Field(main, "bData2"))
+        TypeInto(main, main.Sec8Context, "Hi")
+        Assert.Equal(New Byte() {&H48, &H69}, Field(main, "bData8"))
+    End Sub
+
+    <Fact>
+    Sub TypingAfterACtrlKeyKeepsEachAsciiSectionInAscii()
+        ' Ctrl+C is handled as a paste once; a key typed after it is plain typing, even when the
+        ' box holds Chinese text that a paste would switch to Traditional.
+        main.btnContextMode.PerformClick()
+        Clipboard.SetText("x")
+        For n = 1 To 23
+            Dim box As TextBox = Field(main, "Sec" & n & "Context")
+            box.Text = "Hi"
+            TypeInto(main, box, Keys.Control Or Keys.C)
+            box.Text = "中"
+            box.SelectionStart = 1
+            TypeInto(main, box, "!")
+            Assert.True(main.rbSend_A.Checked, "section " & n)
+            box.Text = ""
+        Next
+    End Sub
+
+    <Fact>
+    Sub HexTextScanOfAStringAndRtfLanguageSwitch()
+        Dim hex = "0a0b0c"
+        HexDataStr_CharScanToRight(hex)
+        Assert.Equal("0a 0b 0c", hex)
+        Assert.Contains("\lang2052", StrConvRtf("{\rtf1\lang1028 a}", &H100))
+    End Sub
+
+    <Fact>
+    Sub UnicodeContextShowsItsTextInTheCodePage()
+        main.btnContextMode.PerformClick()
+        main.rbSend_U.Checked = True
+        main.Sec1Context.Text = "E3 81 82"
+        main.rbSend_V.Checked = True
+        Assert.Equal("あ", main.Sec1Context.Text)
     End Sub
 
     <Fact>
     Sub CtrlVFromTheKeyboardPastesIntoAContextBoxAsPairs()
         ' The box reads Ctrl from the live keyboard, so the keys come from the X server.
-        Clipboard.SetText("0a0b0c")
         main.Activate()
-        main.Sec6Context.Focus()
-        Dim at = main.Sec6Context.PointToScreen(New Drawing.Point(5, 5))
-        Process.Start("xdotool", $"mousemove {at.X} {at.Y} key ctrl+v").WaitForExit()
-        Assert.True(Pump(Function() main.Sec6Context.Text = "0a 0b 0c"), main.Sec6Context.Text)
+        For Each box In {main.Sec6Context, main.Sec4Context}
+            Clipboard.SetText("0a0b0c")
+            box.Focus()
+            Dim at = box.PointToScreen(New Drawing.Point(5, 5))
+            Process.Start("xdotool", $"mousemove {at.X} {at.Y} key ctrl+v").WaitForExit()
+            Assert.True(Pump(Function() box.Text = "0a 0b 0c"), box.Name & ": " & box.Text)
+        Next
     End Sub
 
     <Fact>
@@ -120,25 +159,32 @@ Public Class MainTests
 
     <Fact>
     Sub ImportPutsTheFileInTheChosenSection()
-        Dim source = IO.Path.GetTempFileName()
+        Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
+        Dim source = IO.Path.Combine(folder, "in.bin")
         IO.File.WriteAllBytes(source, New Byte() {&H10, &HFF})
         main.rbSec3.Checked = True
         main.Sec3Context.Text = "01"
         main.OpenFileDialog1.FileName = source
-        WhenShown(Function(f) f.Text = "Open", Sub(f) f.Close())
+        AcceptFileDialog()
         main.btnImport.PerformClick()
         Assert.Equal("01 10 FF ", main.Sec3Context.Text)
         Assert.Equal(New Byte() {1, &H10, &HFF}, Field(main, "bData3"))
+        IO.File.WriteAllBytes(source, New Byte() {})  ' the import let the file go
+        ' Cancel imports nothing, not the last file again.
+        WhenShown(Function(f) f.Text = "Open", Sub(f) f.Close())
+        main.btnImport.PerformClick()
+        Assert.Equal("01 10 FF ", main.Sec3Context.Text)
     End Sub
 
     <Fact>
     Sub ChecksumsOfSectionsTotalAndReceived()
         FillTwoSections()
+        main.Sec2Head.Text = "01"
         main.btnSecChkSum.PerformClick()
         Assert.Equal("68", main.txtChkSum1.Text)
-        Assert.Equal("B1", main.txtChkSum2.Text)
+        Assert.Equal("B2", main.txtChkSum2.Text)
         main.btnTotalCS.PerformClick()
-        Assert.Equal("19", main.txtTotalCS.Text)
+        Assert.Equal("1A", main.txtTotalCS.Text)
 
         Dim receive As frmDataReceive = Field(main, "frmReceive")
         CallPrivate(main, "AppendSafeReceive", New Object() {New Byte() {&H48, &H69, &HFF}})
@@ -150,6 +196,25 @@ Public Class MainTests
         receive.btnReceiveClear.PerformClick()
         Assert.Equal("", receive.txtReceive.Text)
         Assert.Empty(pReceive.RbData)
+    End Sub
+
+    <Fact>
+    Sub ReceivedBytesGoThroughTheCodePageViewAndClearThere()
+        ' Big5 A4 A4 is 中: from the code-page view it shows as Traditional.
+        Dim receive As frmDataReceive = Field(main, "frmReceive")
+        CallPrivate(main, "AppendSafeReceive", New Object() {New Byte() {&HA4, &HA4}})
+        receive.rbReceive_V.Checked = True
+        receive.rbReceive_T.Checked = True
+        Assert.Equal("中", receive.txtReceive.Text)
+        ' A code-page change redraws only the code-page view.
+        receive.rbReceive_A.Checked = True
+        Dim shown = receive.txtReceive.Text
+        receive.cmbUniversal.SelectedIndex = 0
+        Assert.Equal(shown, receive.txtReceive.Text)
+        receive.rbReceive_V.Checked = True
+        receive.btnReceiveClear.PerformClick()
+        receive.cmbUniversal.SelectedIndex = 23
+        Assert.Equal("", receive.txtReceive.Text)
     End Sub
 
     <Fact>

@@ -73,6 +73,36 @@ Public Class SerialTests
         main.btnOpen.PerformClick()
         Assert.Equal("Error!", caption())
         Assert.False(main.SerialPort1.IsOpen)
+
+        ' A stop-bits choice that the port refuses is shown the same way, in both windows.
+        RSettings.cmbComnSelectedIndex = 0
+        RSettings.cmbStopBitsSelectedIndex = 3
+        caption = CloseMessageBox()
+        main.btnOpen.PerformClick()
+        Assert.Equal("Error!", caption())
+        Assert.False(main.SerialPort1.IsOpen)
+        Dim big As New frmBig
+        big.Show()
+        RSettings.cmbStopBitsSelectedIndex2 = 3
+        caption = CloseMessageBox()
+        big.btnOpen.PerformClick()
+        Assert.Equal("Error!", caption())
+        Assert.False(CType(Field(big, "SerialPort1"), SerialPort).IsOpen)
+    End Sub
+
+    <Fact>
+    Sub SendOfAll23SectionsSendsEachOnce()
+        Dim main As New frmMultiSection
+        main.Show()
+        main.btnOpen.PerformClick()
+        For n = 1 To 23
+            CType(Field(main, "Sec" & n & "Context"), TextBox).Text = n.ToString("X2")
+        Next
+        main.txtMicroSec.Text = "x"
+        main.btnSend.PerformClick()
+        Assert.Equal(String.Join(" ", Enumerable.Range(1, 23).Select(Function(n) n.ToString("X2"))), FarEndReads(23))
+        Pump(Function() False, 0.3)
+        Assert.Equal(0, farEnd.BytesToRead)
     End Sub
 
     <Fact>

@@ -49,6 +49,18 @@ Friend Module UI
         Return Function() caption
     End Function
 
+    ''' <summary>
+    ''' Answers the next file dialog with its Open or Save button, for the file name it was given,
+    ''' once it has listed its folder: answered sooner, Mono's dialog hangs.
+    ''' </summary>
+    Sub AcceptFileDialog()
+        WhenShown(Function(f) f.Text = "Open" OrElse f.Text = "Save As",
+                  Sub(f)
+                      Pump(Function() False, 2)
+                      f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                  End Sub)
+    End Sub
+
     ''' <summary>A private field, or a private WithEvents control or port, of the form.</summary>
     Function Field(target As Object, name As String) As Object
         Dim f = target.GetType().GetField(name, Flags)
