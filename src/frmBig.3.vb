@@ -406,9 +406,11 @@ Partial Public Class frmBig
         Else
             'binary file
             Try
-                fs = New IO.FileStream(path, IO.FileMode.Create, IO.FileAccess.Write)
-                ' If bData is Nothing, the exception is caught below and shown as a message.
+                fs = New IO.FileStream(path, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+                ' If bData is Nothing, the exception is caught below and shown as a message, and
+                ' the file is left as it was. A longer file is cut to the new data.
                 fs.Write(bData, 0, bData.Length)
+                fs.SetLength(bData.Length)
                 fs.Close()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Export!")
