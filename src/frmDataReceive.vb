@@ -2,12 +2,8 @@ Imports System.Text
 
 Public Class frmDataReceive
     ''' <summary>
-    ''' bData_V holds the bytes decoded in V mode. String_T and String_S hold the last Traditional
-    ''' and Simplified text.
+    ''' bData_V holds the bytes decoded in V mode.
     ''' </summary>
-    Dim blnUniversal As Boolean = False
-    Dim String_T As String
-    Dim String_S As String
     Dim iUniversal As Integer
     Dim bData_V() As Byte = Nothing
     Private Sub btnReceiveClear_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReceiveClear.Click
@@ -56,7 +52,6 @@ Public Class frmDataReceive
 
     Private Sub rbReceive_V_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbReceive_V.CheckedChanged
         If rbReceive_V.Checked Then
-            blnUniversal = True
             iUniversal = iEncodingCode.GetEncodingCode(cmbUniversal.SelectedIndex)
             ShowModeConvertor(txtReceive, "V", pReceive.RbData, True, pReceive.rOldMode)
         End If
@@ -281,7 +276,6 @@ Public Class frmDataReceive
             Case 3
                 If Input.Text <> "" Then
                     MakeTMem(Input.Text, bData)
-                    String_T = Input.text
                 End If
                 Select Case chRB
                     Case "A"
@@ -329,7 +323,6 @@ Public Class frmDataReceive
             Case 4
                 If Input.Text <> "" Then
                     MakeSMem(Input.Text, bData)
-                    String_S = Input.text
                 End If
                 Select Case chRB
                     Case "A"
@@ -434,7 +427,7 @@ Public Class frmDataReceive
 
     Private Sub frmDataReceive_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Setting the index raises SelectedIndexChanged, which fills iUniversal before any V
-        ' render. blnUniversal is still False, so nothing is redrawn. Index 23 is the "Japanese
+        ' render. V is not checked yet, so nothing is redrawn. Index 23 is the "Japanese
         ' (Shift-JIS)" entry.
         cmbUniversal.SelectedIndex = 23
     End Sub

@@ -168,7 +168,6 @@ Partial Public Class frmMultiSection
         Dim bDataSec As Byte() = Nothing
         Dim bDataLen As Integer
         Dim nSection As Integer
-        Dim bl As Boolean = False
         Dim i As Integer
         Dim j As Integer
         Dim k As Integer
@@ -177,7 +176,6 @@ Partial Public Class frmMultiSection
             ' none is empty, i ends at 94 after the loop. Either way i then moves back one section.
             For i = 25 To 91 Step 3
                 If GroupBox2.Controls(i).Text = "" Then
-                    bl = True
                     Exit For
                 End If
             Next

@@ -357,7 +357,6 @@ Partial Public Class frmMultiSection
                 'CUMode No.11 CTRL+V按下，转入按字符复制模式CZero=0
                 blnCUBCtrlV(4) = True
 
-
             ElseIf e.KeyCode = Keys.Enter Then
 
                 e.SuppressKeyPress = True
@@ -371,7 +370,6 @@ Partial Public Class frmMultiSection
                     CZero(10) = 0
                     'CUMode No.11 CTRL+V按下，转入按字符复制模式CZero=0
                     blnCUBCtrlV(4) = True
-
 
                 Else
                     ' In Unicode mode there is no separate Enter branch here, so Enter goes to
