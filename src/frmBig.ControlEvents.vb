@@ -167,7 +167,7 @@ Partial Public Class frmBig
 
     End Sub
 
-    Private Sub frmMain_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
+    Private Sub frmBig_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
         Dim dNW As Double
         Dim P As Point, PCenter As Point, P2 As Point
 
@@ -665,7 +665,7 @@ Partial Public Class frmBig
         Try
             SerialPort1.Close()
             btnClose.BackColor = Color.OrangeRed
-            btnOpen.BackColor = nbc
+            btnOpen.BackColor = NormalBackColor
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Attention!")
         End Try

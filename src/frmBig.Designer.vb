@@ -70,7 +70,7 @@ Partial Class frmBig
 #Region "全域變數"
     Private HexDataCharCount, HexDataCharCount_U, TextNowPosition, TextNowPosition_U, deleteCount, deleteCount_U As Integer
     Private blnHasNeedAppendSpace, blnHasNeedAppendSpace_U, blnInsertMode, blnInsertMode_U, blnASCIIInsert, blnACtrlV As Boolean
-    Private nbc As System.Drawing.Color 'Normal Back Color
+    Private NormalBackColor As System.Drawing.Color
     Private Send_S, Receive_S As Integer
     Private rBufferDByte() As Byte 'The Length Of Buffer to Receive
     Private bWantTransfA() As Byte 'Which Data for ASCII

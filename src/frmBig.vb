@@ -258,7 +258,7 @@ Partial Public Class frmBig
             ' shown in a box, and the button colours change only on success.
                 SerialPort1.Open()
                 btnOpen.BackColor = Color.OrangeRed
-                btnClose.BackColor = nbc
+                btnClose.BackColor = NormalBackColor
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error!")
             End Try
@@ -607,7 +607,7 @@ Partial Public Class frmBig
     ''' </summary>
     Private Sub HandleSendModeChange(ByVal mode As Char)
         ShowModeConvertor(rtxSend, mode, bData, bData_V, String_T, String_S, True, blnASCIIMemEstablish, OldMode)
-        blnUniversal = If(mode = "V", True, False)
+        blnUniversal = (mode = "V")
         ' The saved trailing bytes are cleared whenever V mode uses a code page other than 932 or
         ' 949.
         If blnUniversal AndAlso iUniversal <> 932 AndAlso iUniversal <> 949 Then

@@ -29,7 +29,7 @@ Partial Class frmHead
         Me.txtAddHead = New System.Windows.Forms.TextBox()
         Me.btnSave = New System.Windows.Forms.Button()
         Me.chkAutoLoad_H = New System.Windows.Forms.CheckBox()
-        Me.blnClear = New System.Windows.Forms.Button()
+        Me.btnClear = New System.Windows.Forms.Button()
         Me.btnLoad = New System.Windows.Forms.Button()
         Me.TableLayoutPanel1.SuspendLayout()
         Me.SuspendLayout()
@@ -122,16 +122,16 @@ Partial Class frmHead
         Me.chkAutoLoad_H.Text = "Auto Load Pre-Saved Data"
         Me.chkAutoLoad_H.UseVisualStyleBackColor = True
         '
-        'blnClear
+        'btnClear
         '
-        Me.blnClear.BackColor = System.Drawing.Color.Snow
-        Me.blnClear.Font = New System.Drawing.Font("Times New Roman", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.blnClear.Location = New System.Drawing.Point(181, 284)
-        Me.blnClear.Name = "blnClear"
-        Me.blnClear.Size = New System.Drawing.Size(66, 21)
-        Me.blnClear.TabIndex = 33
-        Me.blnClear.Text = "Clear"
-        Me.blnClear.UseVisualStyleBackColor = False
+        Me.btnClear.BackColor = System.Drawing.Color.Snow
+        Me.btnClear.Font = New System.Drawing.Font("Times New Roman", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnClear.Location = New System.Drawing.Point(181, 284)
+        Me.btnClear.Name = "btnClear"
+        Me.btnClear.Size = New System.Drawing.Size(66, 21)
+        Me.btnClear.TabIndex = 33
+        Me.btnClear.Text = "Clear"
+        Me.btnClear.UseVisualStyleBackColor = False
         '
         'btnLoad
         '
@@ -153,7 +153,7 @@ Partial Class frmHead
         Me.CancelButton = Me.Cancel_Button
         Me.ClientSize = New System.Drawing.Size(409, 319)
         Me.Controls.Add(Me.btnLoad)
-        Me.Controls.Add(Me.blnClear)
+        Me.Controls.Add(Me.btnClear)
         Me.Controls.Add(Me.chkAutoLoad_H)
         Me.Controls.Add(Me.btnSave)
         Me.Controls.Add(Me.txtAddHead)
@@ -180,6 +180,6 @@ Partial Class frmHead
     Friend WithEvents txtAddHead As TextBox
     Friend WithEvents btnSave As Button
     Friend WithEvents chkAutoLoad_H As CheckBox
-    Friend WithEvents blnClear As Button
+    Friend WithEvents btnClear As Button
     Friend WithEvents btnLoad As Button
 End Class

@@ -94,7 +94,7 @@ Public Class frmHead
     ''' Resets the same editing fields as the Load handler, as if the text had zero length; keep the
     ''' two in step when a field is added.
     ''' </summary>
-    Private Sub blnClear_Click(sender As Object, e As EventArgs) Handles blnClear.Click
+    Private Sub btnClear_Click(sender As Object, e As EventArgs) Handles btnClear.Click
         Heads.strHead = ""
         Heads.blnAddHead = False
         chkAddHead.Checked = False

@@ -242,7 +242,7 @@ Public Class BigTests
                       Assert.Equal("AA CD BB", head.txtAddHead.Text)
                       head.chkAddHead.Checked = True
                       head.btnSave.PerformClick()
-                      head.blnClear.PerformClick()
+                      head.btnClear.PerformClick()
                       Assert.Equal("", Heads.strHead)
                       head.btnLoad.PerformClick()
                       Assert.Equal("AA CD BB", head.txtAddHead.Text)
