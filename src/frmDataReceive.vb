@@ -6,7 +6,7 @@ Public Class frmDataReceive
     ''' </summary>
     Dim iUniversal As Integer
     Dim bData_V() As Byte = Nothing
-    Private Sub btnReceiveClear_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReceiveClear.Click
+    Private Sub btnReceiveClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReceiveClear.Click
         txtReceive.Text = ""
         ' ReDim to -1 leaves a zero-length array, not Nothing. The checksum then shows "00" and
         ' the Binary handler still runs.

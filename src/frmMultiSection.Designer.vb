@@ -157,7 +157,7 @@ Partial Class frmMultiSection
         Me.HelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AAboutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.btnFormat = New System.Windows.Forms.Button()
-        Me.btnCyecle = New System.Windows.Forms.Button()
+        Me.btnCycle = New System.Windows.Forms.Button()
         Me.btnStop = New System.Windows.Forms.Button()
         Me.Timer2 = New System.Windows.Forms.Timer(Me.components)
         Me.txtTotalCS = New System.Windows.Forms.TextBox()
@@ -1874,17 +1874,17 @@ Partial Class frmMultiSection
         Me.btnFormat.Text = "Help..."
         Me.btnFormat.UseVisualStyleBackColor = False
         '
-        'btnCyecle
+        'btnCycle
         '
-        Me.btnCyecle.BackColor = System.Drawing.Color.Teal
-        Me.btnCyecle.Font = New System.Drawing.Font("Times New Roman", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnCyecle.ForeColor = System.Drawing.SystemColors.ButtonHighlight
-        Me.btnCyecle.Location = New System.Drawing.Point(522, 867)
-        Me.btnCyecle.Name = "btnCyecle"
-        Me.btnCyecle.Size = New System.Drawing.Size(103, 30)
-        Me.btnCyecle.TabIndex = 180
-        Me.btnCyecle.Text = "Cyecle Send"
-        Me.btnCyecle.UseVisualStyleBackColor = False
+        Me.btnCycle.BackColor = System.Drawing.Color.Teal
+        Me.btnCycle.Font = New System.Drawing.Font("Times New Roman", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnCycle.ForeColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.btnCycle.Location = New System.Drawing.Point(522, 867)
+        Me.btnCycle.Name = "btnCycle"
+        Me.btnCycle.Size = New System.Drawing.Size(103, 30)
+        Me.btnCycle.TabIndex = 180
+        Me.btnCycle.Text = "Cyecle Send"
+        Me.btnCycle.UseVisualStyleBackColor = False
         '
         'btnStop
         '
@@ -1944,7 +1944,7 @@ Partial Class frmMultiSection
         Me.Controls.Add(Me.btnTotalCS)
         Me.Controls.Add(Me.txtTotalCS)
         Me.Controls.Add(Me.btnStop)
-        Me.Controls.Add(Me.btnCyecle)
+        Me.Controls.Add(Me.btnCycle)
         Me.Controls.Add(Me.btnFormat)
         Me.Controls.Add(Me.MenuStrip1)
         Me.Controls.Add(Me.btnFmBig)

@@ -1,11 +1,11 @@
 Partial Public Class frmMultiSection
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmMutiSection_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmMultiSection_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The receive window is created in Load, so closing this form also disposes it.
         frmReceive.Dispose()
     End Sub
-    Private Sub frmMutiSection_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMultiSection_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         nLCID.iLCID = Globalization.CultureInfo.CurrentCulture.TextInfo.LCID()
         blnMultiSecAutoLoad = My.Settings.MultiSecAutoLoad
         ' Saved sections are loaded before the receive window is created.
@@ -26,7 +26,7 @@ Partial Public Class frmMultiSection
             Try
                 Dim bSendData() As Byte
                 Using myFileStream As System.IO.FileStream = New System.IO.FileStream(strImportFilePath, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-                Dim myBinaryReader As System.IO.BinaryReader = New System.IO.BinaryReader(CType(myFileStream, System.IO.Stream))
+                Dim myBinaryReader As System.IO.BinaryReader = New System.IO.BinaryReader(myFileStream)
                 ' The array is sized to the file length. An empty file gives an empty array and
                 ' the read loop does not run. A length above Integer range makes CInt throw, and
                 ' the Catch below reports it.

@@ -9,12 +9,12 @@ Partial Public Class frmMultiSection
     Public Delegate Sub ChangeRVModeDG()
     Public Delegate Sub SetTextCallback(ByVal Buffer() As Byte)
 
-    Private Sub HelpToolStripMenuItem_Click1(sender As Object, e As EventArgs) Handles HelpToolStripMenuItem.Click
+    Private Sub HelpToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HelpToolStripMenuItem.Click
         Dim frm As Form = New frmHelp()
         frm.ShowDialog()
     End Sub
 
-    Private Sub 參數設定ToolStripMenuItem_Click1(sender As Object, e As EventArgs) Handles 參數設定ToolStripMenuItem.Click
+    Private Sub 參數設定ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 參數設定ToolStripMenuItem.Click
         Dim frm As Form = New frmSetting()
         frm.ShowDialog()
     End Sub
@@ -47,11 +47,11 @@ Partial Public Class frmMultiSection
 
 #End Region
 
-    Private Sub AAboutToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles AAboutToolStripMenuItem.Click
+    Private Sub AAboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AAboutToolStripMenuItem.Click
         AboutBox1.ShowDialog()
     End Sub
 
-    Private Sub btnCyecle_Click(sender As Object, e As EventArgs) Handles btnCyecle.Click
+    Private Sub btnCyecle_Click(sender As Object, e As EventArgs) Handles btnCycle.Click
         ' Cyclic sending starts only while the port is open. Stop before Start restarts the
         ' interval count, so a second click does not send early.
         If SerialPort1.IsOpen Then

@@ -19,7 +19,7 @@ Partial Public Class frmMultiSection
         blnBinaryContex = True
         ' Keeps btnOpen's back colour as the designer set it, before anything at run time alters
         ' it.
-        nbc = btnOpen.BackColor
+        NormalBackColor = btnOpen.BackColor
         ' ReDim without Preserve replaces the declared 24-element array with a zeroed one of 23
         ' elements (indices 0 to 22), one per section.
         ReDim TextNowPositionH(22)

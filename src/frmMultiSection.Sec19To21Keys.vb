@@ -140,7 +140,7 @@ Partial Public Class frmMultiSection
         ElseIf rbSend_A.Checked Then
             ' SelectionStart read in KeyPress is the caret position before the typed character
             ' lands.
-            MakeOneAMem(Me.Sec20Context, e.KeyChar, CType(Me.Sec20Context.SelectionStart, Integer), blnInsertModeC(19), bData20, blnASCIIMemEstablish(19))
+            MakeOneAMem(Me.Sec20Context, e.KeyChar, Me.Sec20Context.SelectionStart, blnInsertModeC(19), bData20, blnASCIIMemEstablish(19))
         End If
     End Sub
 
@@ -172,7 +172,7 @@ Partial Public Class frmMultiSection
         ElseIf rbSend_A.Checked Then
             If blnCACtrlV(19) Then
                 blnCACtrlV(19) = False
-                MakeACtrlVMem(Me.Sec20Context, CType(Me.Sec20Context.SelectionStart, Integer), blnInsertModeC(19), bData20, blnASCIIMemEstablish(19))
+                MakeACtrlVMem(Me.Sec20Context, Me.Sec20Context.SelectionStart, blnInsertModeC(19), bData20, blnASCIIMemEstablish(19))
                 ' The order of tests matters: Traditional, then Simplified, then ASCII, then
                 ' Unicode. The first match wins, so text passing the Traditional test is never
                 ' tried as Simplified.
@@ -317,7 +317,7 @@ Partial Public Class frmMultiSection
             HexDataChar_KeyPress(Sec21Context, e, TextNowPositionC_U(20), HexDataCharCountC_U(20), blnHasNeedAppendSpaceC_U(20))
         ElseIf rbSend_A.Checked Then
             ' The caret position passed is where the typed character will be inserted.
-            MakeOneAMem(Me.Sec21Context, e.KeyChar, CType(Me.Sec21Context.SelectionStart, Integer), blnInsertModeC(20), bData21, blnASCIIMemEstablish(20))
+            MakeOneAMem(Me.Sec21Context, e.KeyChar, Me.Sec21Context.SelectionStart, blnInsertModeC(20), bData21, blnASCIIMemEstablish(20))
         End If
     End Sub
 End Class

@@ -239,7 +239,7 @@ Partial Public Class frmMultiSection
         btnSave.Location = New Point(1124 + AdjustY.X, 834 + AdjustY.Y)
         btnClear.Location = New Point(1197 + AdjustY.X, 834 + AdjustY.Y)
         btnSend.Location = New Point(1269 + AdjustY.X, 834 + AdjustY.Y)
-        btnCyecle.Location = New Point(522 + AdjustY.X, 834 + AdjustY.Y)
+        btnCycle.Location = New Point(522 + AdjustY.X, 834 + AdjustY.Y)
         btnStop.Location = New Point(620 + AdjustY.X, 834 + AdjustY.Y)
         Label3.Location = New Point(270 + AdjustY.X, 884 + AdjustY.Y)
         txtMicroSec.Location = New Point(420 + AdjustY.X, 883 + AdjustY.Y)

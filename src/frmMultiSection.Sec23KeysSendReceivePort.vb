@@ -378,12 +378,12 @@ Partial Public Class frmMultiSection
         Dim d As New ChangeRVModeDG(AddressOf ChangeRVMode)
         Invoke(d)
         ' A Data Receive window that the user closed is opened again for the data.
-        Invoke(New BringToFrontCallback(AddressOf BtFSafeThread))
+        Invoke(New BringToFrontCallback(AddressOf ShowReceiveWindow))
         AppendThread = New Threading.Thread(AddressOf SafeReceive)
         AppendThread.Start()
     End Sub
 
-    Private Sub BtFSafeThread()
+    Private Sub ShowReceiveWindow()
         If frmReceive.Visible = False Then
             frmReceive = New frmDataReceive
             frmReceive.Show()
@@ -489,7 +489,7 @@ Partial Public Class frmMultiSection
                 ' OrangeRed marks the button that matches the port's current state. If Open or a
                 ' setting throws, the colors stay unchanged and the message is shown.
                 btnOpen.BackColor = Color.OrangeRed
-                btnClose.BackColor = nbc
+                btnClose.BackColor = NormalBackColor
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error!")
             End Try
@@ -500,7 +500,7 @@ Partial Public Class frmMultiSection
         Try
             SerialPort1.Close()
             btnClose.BackColor = Color.OrangeRed
-            btnOpen.BackColor = nbc
+            btnOpen.BackColor = NormalBackColor
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Attention!")
         End Try

@@ -22,7 +22,7 @@ Partial Public Class frmMultiSection
     Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnFormat As System.Windows.Forms.Button
     Friend WithEvents AAboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnCyecle As System.Windows.Forms.Button
+    Friend WithEvents btnCycle As System.Windows.Forms.Button
     Friend WithEvents btnStop As System.Windows.Forms.Button
     ''' <summary>
     ''' This timer also ticks on the UI thread, so its handler and Timer1's never run at the same
@@ -62,7 +62,7 @@ Partial Public Class frmMultiSection
     ''' Color is a structure, so until it is assigned this holds Color.Empty, which is not the same
     ''' as any named color such as Black.
     ''' </summary>
-    Dim nbc As Color
+    Dim NormalBackColor As Color
 
 
     Dim iUniversal As Integer
@@ -95,20 +95,12 @@ Partial Public Class frmMultiSection
     Dim bData22() As Byte
     Dim bData23() As Byte
 
-    Dim intMouseLocation_X As Integer
-    Dim intMouseLocation_Y As Integer
-
     Dim blnMultiSecAutoLoad As Boolean
     ''' <summary>
     ''' A Thread object runs only once: calling Start again after it has finished throws
     ''' ThreadStateException, so every new run needs a new Thread assigned here.
     ''' </summary>
     Dim AppendThread As Thread
-    ''' <summary>
-    ''' As with AppendThread, code running on this thread must not read or write controls directly;
-    ''' doing so from a non-UI thread raises a cross-thread exception under the debugger.
-    ''' </summary>
-    Dim BtFThread As Thread
     ''' <summary>
     ''' One slot per section box, zeroed when Ctrl+V switches that box to pasting.
     ''' </summary>

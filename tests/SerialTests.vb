@@ -189,7 +189,7 @@ Public Class SerialTests
         Assert.True(DateTime.Now - started >= TimeSpan.FromMilliseconds(180))
         Assert.Equal("01 02", FarEndReads(2))
 
-        main.btnCyecle.PerformClick()
+        main.btnCycle.PerformClick()
         Pump(Function() farEnd.BytesToRead >= 6)
         main.btnStop.PerformClick()
         Pump(Function() False, 0.5)
