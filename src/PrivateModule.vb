@@ -23,7 +23,6 @@ Module privateModule
     ''' </summary>
     Dim KeyUpKeyCode As Keys = Keys.V
     Dim blnKeyDownNoUp As Boolean
-    Public blnDefaultForeColorMB As Boolean
     ''' <summary>
     ''' Plain storage with no checks. Each property ending in 2 has its own field, independent of
     ''' the one without.
@@ -110,7 +109,7 @@ Module privateModule
                 iParitySelectedIndex2 = Value
             End Set
         End Property
-        Property cmbDataBitsSeletedIndex() As Integer
+        Property cmbDataBitsSelectedIndex() As Integer
             Get
                 Return iDataBitsSelectedIndex
             End Get
@@ -118,7 +117,7 @@ Module privateModule
                 iDataBitsSelectedIndex = Value
             End Set
         End Property
-        Property cmbDataBitsSeletedIndex2() As Integer
+        Property cmbDataBitsSelectedIndex2() As Integer
             Get
                 Return iDataBitsSelectedIndex2
             End Get
@@ -224,23 +223,23 @@ Module privateModule
         End Property
     End Class
     Public Class intLCID
-        Private bi As Integer
+        Private intLocaleID As Integer
         Property iLCID() As Integer
             Get
-                Return bi
+                Return intLocaleID
             End Get
             Set(ByVal Value As Integer)
-                bi = Value
+                intLocaleID = Value
             End Set
         End Property
     End Class
     ''' <summary>
-    ''' iKeyDown is the repeat count kept by the KeyDown handlers. bMbeKeyMiddle is set by
+    ''' iKeyDown is the repeat count kept by the KeyDown handlers. bKeyInMiddle is set by
     ''' HexDataChar_KeyPress.
     ''' </summary>
     Public Class numericKeyDownNoUpTimes
         Private intKeyDown As Integer = 0
-        Private blnKeySequence As Boolean
+        Private blnKeyInMiddle As Boolean
         Public Property iKeyDown() As Integer
             Get
                 Return intKeyDown
@@ -249,12 +248,12 @@ Module privateModule
                 intKeyDown = Value
             End Set
         End Property
-        Public Property bMbeKeyMiddle() As Boolean
+        Public Property bKeyInMiddle() As Boolean
             Get
-                Return blnKeySequence
+                Return blnKeyInMiddle
             End Get
             Set(ByVal Value As Boolean)
-                blnKeySequence = Value
+                blnKeyInMiddle = Value
             End Set
         End Property
     End Class
@@ -272,13 +271,13 @@ Module privateModule
         End Function
     End Class
     Public Class iUniversal_U
-        Private iUniversal_US As Integer
-        Property bj() As Integer
+        Private intCodePage As Integer
+        Property iCodePage() As Integer
             Get
-                Return iUniversal_US
+                Return intCodePage
             End Get
             Set(ByVal Value As Integer)
-                iUniversal_US = Value
+                intCodePage = Value
             End Set
         End Property
     End Class
@@ -612,11 +611,11 @@ Module privateModule
                     'do nothing
                 End If
             End If
-            ' bMbeKeyMiddle is True when the digit was typed before the end of the text.
+            ' bKeyInMiddle is True when the digit was typed before the end of the text.
             If TextNowPosition = rTextObject.TextLength + 1 Then
-                nKeyDown.bMbeKeyMiddle = False
+                nKeyDown.bKeyInMiddle = False
             Else
-                nKeyDown.bMbeKeyMiddle = True
+                nKeyDown.bKeyInMiddle = True
             End If
         Else
             ' Handled stops the box from inserting a non-hex character.
@@ -988,35 +987,23 @@ Module privateModule
     ''' </summary>
     Public Function ChrN(ByVal KeyValue As Byte) As Char
         Select Case KeyValue
-            Case 48, Keys.NumPad0 : Return "0"
-            Case 49, Keys.NumPad1 : Return "1"
-            Case 50, Keys.NumPad2 : Return "2"
-            Case 51, Keys.NumPad3 : Return "3"
-            Case 52, Keys.NumPad4 : Return "4"
-            Case 53, Keys.NumPad5 : Return "5"
-            Case 54, Keys.NumPad6 : Return "6"
-            Case 55, Keys.NumPad7 : Return "7"
-            Case 56, Keys.NumPad8 : Return "8"
-            Case 57, Keys.NumPad9 : Return "9"
-            Case 96, Keys.NumPad0 : Return "0"
-            Case 97, Keys.NumPad1 : Return "1"
-            Case 98, Keys.NumPad2 : Return "2"
-            Case 99, Keys.NumPad3 : Return "3"
-            Case 100, Keys.NumPad4 : Return "4"
-            Case 101, Keys.NumPad5 : Return "5"
-            Case 102, Keys.NumPad6 : Return "6"
-            Case 103, Keys.NumPad7 : Return "7"
-            Case 104, Keys.NumPad8 : Return "8"
-            Case 105, Keys.NumPad9 : Return "9"
-            Case 65 : Return "A"
-            Case 66 : Return "B"
-            Case 67 : Return "C"
-            Case 68 : Return "D"
-            Case 69 : Return "E"
-            Case 70 : Return "F"
-            Case 109 : Return "-"
-            Case 58, 59, 60, 61, 62, 63, 64
-            Case 106, 107, 108
+            Case Keys.D0, Keys.NumPad0 : Return "0"
+            Case Keys.D1, Keys.NumPad1 : Return "1"
+            Case Keys.D2, Keys.NumPad2 : Return "2"
+            Case Keys.D3, Keys.NumPad3 : Return "3"
+            Case Keys.D4, Keys.NumPad4 : Return "4"
+            Case Keys.D5, Keys.NumPad5 : Return "5"
+            Case Keys.D6, Keys.NumPad6 : Return "6"
+            Case Keys.D7, Keys.NumPad7 : Return "7"
+            Case Keys.D8, Keys.NumPad8 : Return "8"
+            Case Keys.D9, Keys.NumPad9 : Return "9"
+            Case Keys.A : Return "A"
+            Case Keys.B : Return "B"
+            Case Keys.C : Return "C"
+            Case Keys.D : Return "D"
+            Case Keys.E : Return "E"
+            Case Keys.F : Return "F"
+            Case Keys.Subtract : Return "-"
         End Select
         Return "Z"
     End Function
@@ -1824,12 +1811,12 @@ Module privateModule
             MakeUMem(iString, bData)
             strA = (CBinA2BinShowStr(bData))
         ElseIf USelection.rbSelect = "K" Then
-            ' 949 is Korean and 932 Japanese. "V" uses the code page held in iUniversal_US.bj.
+            ' 949 is Korean and 932 Japanese. "V" uses the code page held in iUniversal_US.iCodePage.
             strA = CBinA2BinShowStr(System.Text.Encoding.UTF8.GetBytes(System.Text.Encoding.GetEncoding(949).GetString(bData))) ' KoranBlock selected  
         ElseIf USelection.rbSelect = "J" Then
             strA = CBinA2BinShowStr(System.Text.Encoding.UTF8.GetBytes(System.Text.Encoding.GetEncoding(932).GetString(bData))) ' JapaneseBlock selected
         ElseIf USelection.rbSelect = "V" Then
-            strA = CBinA2BinShowStr(System.Text.Encoding.UTF8.GetBytes(System.Text.Encoding.GetEncoding(iUniversal_US.bj).GetString(bData)))
+            strA = CBinA2BinShowStr(System.Text.Encoding.UTF8.GetBytes(System.Text.Encoding.GetEncoding(iUniversal_US.iCodePage).GetString(bData)))
         End If
     End Sub
     ''' <summary>
@@ -1866,9 +1853,9 @@ Module privateModule
                 tempString = CBinA2BinShowStr(System.Text.Encoding.UTF8.GetBytes(System.Text.Encoding.GetEncoding(932).GetString(tempData)))
             End If
         ElseIf USelection.rbSelect = "V" Then
-            strA = CBinA2BinShowStr(System.Text.Encoding.UTF8.GetBytes(System.Text.Encoding.GetEncoding(iUniversal_US.bj).GetString(bData)))
+            strA = CBinA2BinShowStr(System.Text.Encoding.UTF8.GetBytes(System.Text.Encoding.GetEncoding(iUniversal_US.iCodePage).GetString(bData)))
             If Not tempData Is Nothing Then
-                tempString = CBinA2BinShowStr(System.Text.Encoding.UTF8.GetBytes(System.Text.Encoding.GetEncoding(iUniversal_US.bj).GetString(tempData)))
+                tempString = CBinA2BinShowStr(System.Text.Encoding.UTF8.GetBytes(System.Text.Encoding.GetEncoding(iUniversal_US.iCodePage).GetString(tempData)))
             End If
         End If
     End Sub

@@ -50,7 +50,7 @@ Partial Public Class frmBig
         My.Settings.cmbCOMnSelectedIndex2 = RSettings.cmbComnSelectedIndex2
         My.Settings.cmbBaudSelectedIndex2 = RSettings.cmbBaudSelectedIndex2
         My.Settings.cmbParitySelectedIndex2 = RSettings.cmbParitySelectedIndex2
-        My.Settings.cmbDataBitsSelectedIndex2 = RSettings.cmbDataBitsSeletedIndex2
+        My.Settings.cmbDataBitsSelectedIndex2 = RSettings.cmbDataBitsSelectedIndex2
         My.Settings.cmbStopBitsSelectedIndex2 = RSettings.cmbStopBitsSelectedIndex2
         My.Settings.cmbHandShakingSelectedIndex2 = RSettings.cmbHandShakingSelectedIndex2
 
@@ -510,7 +510,7 @@ Partial Public Class frmBig
             RSettings.cmbComnSelectedIndex2 = My.Settings.cmbCOMnSelectedIndex2
             RSettings.cmbBaudSelectedIndex2 = My.Settings.cmbBaudSelectedIndex2
             RSettings.cmbParitySelectedIndex2 = My.Settings.cmbParitySelectedIndex2
-            RSettings.cmbDataBitsSeletedIndex2 = My.Settings.cmbDataBitsSelectedIndex2
+            RSettings.cmbDataBitsSelectedIndex2 = My.Settings.cmbDataBitsSelectedIndex2
             RSettings.cmbStopBitsSelectedIndex2 = My.Settings.cmbStopBitsSelectedIndex2
             RSettings.cmbHandShakingSelectedIndex2 = My.Settings.cmbHandShakingSelectedIndex2
         End If
@@ -601,7 +601,7 @@ Partial Public Class frmBig
                 blnBUCtrlV = False
             Else
                 HexDataChar_KeyUp(rtxSend, e.KeyCode, e.KeyValue, TextNowPosition, HexDataCharCount, blnInsertMode, blnNeedInsertSpaceBehind, blnNeedInsertSpaceBefore, blnInsertNum)
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle = True Then HexData_CharScanToRight(rtxSend)
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle = True Then HexData_CharScanToRight(rtxSend)
             End If
         ElseIf rbSend_U.Checked Then
             If blnBUCtrlV Then
@@ -609,7 +609,7 @@ Partial Public Class frmBig
                 blnBUCtrlV = False
             Else
                 HexDataChar_KeyUp(rtxSend, e.KeyCode, e.KeyValue, TextNowPosition_U, HexDataCharCount_U, blnInsertMode_U, blnNeedInsertSpaceBehind_U, blnNeedInsertSpaceBefore_U, blnInsertNum)
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle = True Then HexData_CharScanToRight(rtxSend)
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle = True Then HexData_CharScanToRight(rtxSend)
             End If
         ElseIf rbSend_A.Checked And blnACtrlV Then
             MakeACtrlVMem(rtxSend, rtxSend.SelectionStart, blnASCIIInsert, bData, blnASCIIMemEstablish)

@@ -222,7 +222,7 @@ Partial Public Class frmBig
                     SerialPort1.Parity = Parity.Space
             End Select
 
-            Select Case RSettings.cmbDataBitsSeletedIndex2
+            Select Case RSettings.cmbDataBitsSelectedIndex2
                 Case 0
                     SerialPort1.DataBits = 8
                 Case 1
@@ -582,7 +582,7 @@ Partial Public Class frmBig
                         txtReceive.Text = CBinA2BinShowStr(Encoding.UTF8.GetBytes(Encoding.GetEncoding(932).GetString(bData_R)))
 
                     Case "V"
-                        txtReceive.Text = CBinA2BinShowStr(Encoding.UTF8.GetBytes(Encoding.GetEncoding(iUniversal_US.bj).GetString(bData_R)))
+                        txtReceive.Text = CBinA2BinShowStr(Encoding.UTF8.GetBytes(Encoding.GetEncoding(iUniversal_US.iCodePage).GetString(bData_R)))
                 End Select
             ElseIf rbReceive_A.Checked = True Then
                 txtReceive.Text = CBinA2AStr(bData_R)

@@ -73,8 +73,8 @@ Partial Public Class frmMultiSection
         ReDim blnHasNeedAppendSpaceH_U(22)
         ReDim blnHasNeedAppendSpaceC_U(22)
         ReDim blnHasNeedAppendSpaceE_U(22)
-        ' Resets the shared receive mode in PrivateM_Module each time this form is constructed.
-        PrivateM_Module.pReceive.rOldMode = 0
+        ' Resets the shared receive mode in ReceiveModule each time this form is constructed.
+        ReceiveModule.pReceive.rOldMode = 0
         ReDim blnBinaryCZeroFirst(22)
         ReDim blnASCIIMemEstablish(22)
         ' The literal replaces the declared array with a 3 x 23 one. The first index is the field
@@ -359,8 +359,8 @@ Partial Public Class frmMultiSection
                 HexDataChar_KeyUp(Sec1Context, e.KeyCode, e.KeyValue, TextNowPositionC(0), HexDataCharCountC(0),
                                   blnInsertModeC(0), blnNeedInsertSpaceBehind(1, 0), blnNeedInsertSpaceBefore(1, 0), blnInsertNum)
                 ' HexData_CharScanToRight runs only when nKeyDown counts two or more key-downs and
-                ' bMbeKeyMiddle is set.
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle = True Then HexData_CharScanToRight(Sec1Context)
+                ' bKeyInMiddle is set.
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle = True Then HexData_CharScanToRight(Sec1Context)
             End If
         ElseIf rbSend_U.Checked Then
             If blnCUBCtrlV(0) Then
@@ -369,7 +369,7 @@ Partial Public Class frmMultiSection
             Else
                 HexDataChar_KeyUp(Sec1Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(0), HexDataCharCountC_U(0),
                                   blnInsertModeC_U(0), blnNeedInsertSpaceBehind_U(1, 0), blnNeedInsertSpaceBefore_U(1, 0), blnInsertNum)
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle = True Then HexData_CharScanToRight(Sec1Context)
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle = True Then HexData_CharScanToRight(Sec1Context)
             End If
         ElseIf rbSend_A.Checked Then
             If blnCACtrlV(0) Then

@@ -184,7 +184,7 @@ Partial Public Class frmMultiSection
             '键盘一般按键（或其它情形）处理
             HexDataChar_KeyUp(Sec11Context, e.KeyCode, e.KeyValue, TextNowPositionC(10), HexDataCharCountC(10), blnInsertModeC(10), blnNeedInsertSpaceBehind(1, 10), blnNeedInsertSpaceBefore(1, 10), blnInsertNum)
             '鼠标中间键控制的SCROLL功能，按下该键且未松开时，向右移动
-            If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then HexData_CharScanToRight(Sec11Context)
+            If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then HexData_CharScanToRight(Sec11Context)
             Exit Sub
         End If
         '
@@ -196,7 +196,7 @@ Partial Public Class frmMultiSection
             '
             HexDataChar_KeyUp(Sec11Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(10), HexDataCharCountC_U(10), blnInsertModeC_U(10), blnNeedInsertSpaceBehind_U(1, 10), blnNeedInsertSpaceBefore_U(1, 10), blnInsertNum)
             '鼠标中间键控制的SCROLL功能，按下该键且未松开时，向右移动
-            If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then HexData_CharScanToRight(Sec11Context)
+            If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then HexData_CharScanToRight(Sec11Context)
             Exit Sub
         End If
 
@@ -419,7 +419,7 @@ Partial Public Class frmMultiSection
             '键盘一般按键（或其它情形）处理
             HexDataChar_KeyUp(Sec12Context, e.KeyCode, e.KeyValue, TextNowPositionC(11), HexDataCharCountC(11), blnInsertModeC(11), blnNeedInsertSpaceBehind(1, 11), blnNeedInsertSpaceBefore(1, 11), blnInsertNum)
             '鼠标中间键控制的SCROLL功能，按下该键且未松开时，向右移动
-            If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then HexData_CharScanToRight(Sec12Context)
+            If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then HexData_CharScanToRight(Sec12Context)
             Exit Sub
         End If
         '
@@ -429,7 +429,7 @@ Partial Public Class frmMultiSection
             '
             HexDataChar_KeyUp(Sec12Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(11), HexDataCharCountC_U(11), blnInsertModeC_U(11), blnNeedInsertSpaceBehind_U(1, 11), blnNeedInsertSpaceBefore_U(1, 11), blnInsertNum)
             '鼠标中间键控制的SCROLL功能，按下该键且未松开时，向右移动
-            If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then HexData_CharScanToRight(Sec12Context)
+            If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then HexData_CharScanToRight(Sec12Context)
             Exit Sub
         End If
         '

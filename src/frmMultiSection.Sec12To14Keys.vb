@@ -155,7 +155,7 @@ Partial Public Class frmMultiSection
                 HexDataChar_KeyUp(Sec13Context, e.KeyCode, e.KeyValue, TextNowPositionC(12), HexDataCharCountC(12), blnInsertModeC(12), blnNeedInsertSpaceBehind(1, 12), blnNeedInsertSpaceBefore(1, 12), blnInsertNum)
                 ' This runs after HexDataChar_KeyUp, so it scans the text as that call left it.
                 ' And evaluates both operands.
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then HexData_CharScanToRight(Sec13Context)
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then HexData_CharScanToRight(Sec13Context)
 
             End If
         ElseIf rbSend_U.Checked Then
@@ -164,7 +164,7 @@ Partial Public Class frmMultiSection
                 blnCUBCtrlV(12) = False
             Else
                 HexDataChar_KeyUp(Sec13Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(12), HexDataCharCountC_U(12), blnInsertModeC_U(12), blnNeedInsertSpaceBehind_U(1, 12), blnNeedInsertSpaceBefore_U(1, 12), blnInsertNum)
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then HexData_CharScanToRight(Sec13Context)
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then HexData_CharScanToRight(Sec13Context)
 
             End If
         ElseIf rbSend_A.Checked Then

@@ -24,7 +24,7 @@ Partial Public Class frmMultiSection
                 HexDataChar_KeyUp(Sec14Context, e.KeyCode, e.KeyValue, TextNowPositionC(13), HexDataCharCountC(13), blnInsertModeC(13), blnNeedInsertSpaceBehind(1, 13), blnNeedInsertSpaceBefore(1, 13), blnInsertNum)
                 ' The scan runs only after HexDataChar_KeyUp has handled this key. Both conditions
                 ' are always evaluated, because And does not short-circuit.
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then
                     Call HexData_CharScanToRight(Sec14Context)
                 End If
             End If
@@ -34,7 +34,7 @@ Partial Public Class frmMultiSection
                 blnCUBCtrlV(13) = False
             Else
                 HexDataChar_KeyUp(Sec14Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(13), HexDataCharCountC_U(13), blnInsertModeC_U(13), blnNeedInsertSpaceBehind_U(1, 13), blnNeedInsertSpaceBefore_U(1, 13), blnInsertNum)
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then
                     Call HexData_CharScanToRight(Sec14Context)
                 End If
             End If
@@ -203,7 +203,7 @@ Partial Public Class frmMultiSection
                 blnCUBCtrlV(14) = False
             Else
                 HexDataChar_KeyUp(Sec15Context, e.KeyCode, e.KeyValue, TextNowPositionC(14), HexDataCharCountC(14), blnInsertModeC(14), blnNeedInsertSpaceBehind(1, 14), blnNeedInsertSpaceBefore(1, 14), blnInsertNum)
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then
                     Call HexData_CharScanToRight(Sec15Context)
                 End If
             End If
@@ -213,7 +213,7 @@ Partial Public Class frmMultiSection
                 blnCUBCtrlV(14) = False
             Else
                 HexDataChar_KeyUp(Sec15Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(14), HexDataCharCountC_U(14), blnInsertModeC_U(14), blnNeedInsertSpaceBehind_U(1, 14), blnNeedInsertSpaceBefore_U(1, 14), blnInsertNum)
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then
                     Call HexData_CharScanToRight(Sec15Context)
                 End If
             End If

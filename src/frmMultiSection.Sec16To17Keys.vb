@@ -74,7 +74,7 @@ Partial Public Class frmMultiSection
                 Call HexDataChar_KeyUp(Sec16Context, e.KeyCode, e.KeyValue, TextNowPositionC(15), HexDataCharCountC(15), blnInsertModeC(15), blnNeedInsertSpaceBehind(1, 15), blnNeedInsertSpaceBefore(1, 15), blnInsertNum)
                 ' The scan to the right runs only after HexDataChar_KeyUp has processed this
                 ' release.
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then
                     Call HexData_CharScanToRight(Sec16Context)
                 End If
             End If
@@ -86,7 +86,7 @@ Partial Public Class frmMultiSection
                     blnCUBCtrlV(15) = False
                 Else
                     Call HexDataChar_KeyUp(Sec16Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(15), HexDataCharCountC_U(15), blnInsertModeC_U(15), blnNeedInsertSpaceBehind_U(1, 15), blnNeedInsertSpaceBefore_U(1, 15), blnInsertNum)
-                    If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then
+                    If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then
                         Call HexData_CharScanToRight(Sec16Context)
                     End If
                 End If
@@ -285,7 +285,7 @@ Partial Public Class frmMultiSection
                 Call HexDataChar_KeyUp(Sec17Context, e.KeyCode, e.KeyValue, TextNowPositionC(16), HexDataCharCountC(16), blnInsertModeC(16), blnNeedInsertSpaceBehind(1, 16), blnNeedInsertSpaceBefore(1, 16), blnInsertNum)
                 ' The scan to the right runs only after HexDataChar_KeyUp has processed this
                 ' release.
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then
                     Call HexData_CharScanToRight(Sec17Context)
                 End If
             End If
@@ -297,7 +297,7 @@ Partial Public Class frmMultiSection
                     blnCUBCtrlV(16) = False
                 Else
                     Call HexDataChar_KeyUp(Sec17Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(16), HexDataCharCountC_U(16), blnInsertModeC_U(16), blnNeedInsertSpaceBehind_U(1, 16), blnNeedInsertSpaceBefore_U(1, 16), blnInsertNum)
-                    If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then
+                    If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then
                         Call HexData_CharScanToRight(Sec17Context)
                     End If
                 End If

@@ -113,7 +113,7 @@ Partial Public Class frmMultiSection
                 ' And evaluates both operands, so both members of nKeyDown are read on every
                 ' KeyUp. HexData_CharScanToRight runs only after HexDataChar_KeyUp has updated the
                 ' field.
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then
                     HexData_CharScanToRight(Sec18Context)
                 End If
             End If
@@ -123,7 +123,7 @@ Partial Public Class frmMultiSection
                 blnCUBCtrlV(17) = False
             Else
                 HexDataChar_KeyUp(Sec18Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(17), HexDataCharCountC_U(17), blnInsertModeC_U(17), blnNeedInsertSpaceBehind_U(1, 17), blnNeedInsertSpaceBefore_U(1, 17), blnInsertNum)
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then
                     HexData_CharScanToRight(Sec18Context)
                 End If
             End If
@@ -282,7 +282,7 @@ Partial Public Class frmMultiSection
                 blnCUBCtrlV(18) = False
             Else
                 HexDataChar_KeyUp(Sec19Context, e.KeyCode, e.KeyValue, TextNowPositionC(18), HexDataCharCountC(18), blnInsertModeC(18), blnNeedInsertSpaceBehind(1, 18), blnNeedInsertSpaceBefore(1, 18), blnInsertNum)
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then
                     HexData_CharScanToRight(Sec19Context)
                 End If
             End If
@@ -292,7 +292,7 @@ Partial Public Class frmMultiSection
                 blnCUBCtrlV(18) = False
             Else
                 HexDataChar_KeyUp(Sec19Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(18), HexDataCharCountC_U(18), blnInsertModeC_U(18), blnNeedInsertSpaceBehind_U(1, 18), blnNeedInsertSpaceBefore_U(1, 18), blnInsertNum)
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then
                     HexData_CharScanToRight(Sec19Context)
                 End If
             End If

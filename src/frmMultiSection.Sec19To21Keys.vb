@@ -155,7 +155,7 @@ Partial Public Class frmMultiSection
                 HexDataChar_KeyUp(Sec20Context, e.KeyCode, e.KeyValue, TextNowPositionC(19), HexDataCharCountC(19), blnInsertModeC(19), blnNeedInsertSpaceBehind(1, 19), blnNeedInsertSpaceBefore(1, 19), blnInsertNum)
                 ' The rescan runs after HexDataChar_KeyUp has updated the text, so it sees the
                 ' final contents.
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then
                     HexData_CharScanToRight(Me.Sec20Context)
                 End If
             End If
@@ -165,7 +165,7 @@ Partial Public Class frmMultiSection
                 blnCUBCtrlV(19) = False
             Else
                 HexDataChar_KeyUp(Sec20Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(19), HexDataCharCountC_U(19), blnInsertModeC_U(19), blnNeedInsertSpaceBehind_U(1, 19), blnNeedInsertSpaceBefore_U(1, 19), blnInsertNum)
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then
                     HexData_CharScanToRight(Me.Sec20Context)
                 End If
             End If

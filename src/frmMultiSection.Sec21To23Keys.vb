@@ -16,7 +16,7 @@ Partial Public Class frmMultiSection
             Else
                 Call HexDataChar_KeyUp(Sec21Context, e.KeyCode, e.KeyValue, TextNowPositionC(20), HexDataCharCountC(20), blnInsertModeC(20), Me.blnNeedInsertSpaceBehind(1, 20), Me.blnNeedInsertSpaceBefore(1, 20), blnInsertNum)
                 '连续按双击删除键有BUG
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then Call HexData_CharScanToRight(Sec21Context)
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then Call HexData_CharScanToRight(Sec21Context)
             End If
         ElseIf rbSend_U.Checked = True Then
             If blnCUBCtrlV(20) = True Then
@@ -25,7 +25,7 @@ Partial Public Class frmMultiSection
             Else
                 Call HexDataChar_KeyUp(Sec21Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(20), HexDataCharCountC_U(20), blnInsertModeC_U(20), Me.blnNeedInsertSpaceBehind_U(1, 20), Me.blnNeedInsertSpaceBefore_U(1, 20), blnInsertNum)
                 '连续按双击删除键有BUG。
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then Call HexData_CharScanToRight(Sec21Context)
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then Call HexData_CharScanToRight(Sec21Context)
             End If
         ElseIf rbSend_A.Checked Then
             If blnCACtrlV(20) = True Then
@@ -202,7 +202,7 @@ Partial Public Class frmMultiSection
             Else
                 Call HexDataChar_KeyUp(Sec22Context, e.KeyCode, e.KeyValue, TextNowPositionC(21), HexDataCharCountC(21), blnInsertModeC(21), Me.blnNeedInsertSpaceBehind(1, 21), Me.blnNeedInsertSpaceBefore(1, 21), blnInsertNum)
                 '连续按双击删除键有BUG
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then Call HexData_CharScanToRight(Sec22Context)
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then Call HexData_CharScanToRight(Sec22Context)
             End If
         ElseIf rbSend_U.Checked = True Then
             If blnCUBCtrlV(21) = True Then
@@ -211,7 +211,7 @@ Partial Public Class frmMultiSection
             Else
                 Call HexDataChar_KeyUp(Sec22Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(21), HexDataCharCountC_U(21), blnInsertModeC_U(21), Me.blnNeedInsertSpaceBehind_U(1, 21), Me.blnNeedInsertSpaceBefore_U(1, 21), blnInsertNum)
                 '连续按双击删除键有BUG。
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then Call HexData_CharScanToRight(Sec22Context)
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then Call HexData_CharScanToRight(Sec22Context)
             End If
         ElseIf rbSend_A.Checked Then
             If blnCACtrlV(21) = True Then

@@ -64,7 +64,7 @@ Partial Public Class frmMultiSection
                 ' In the NeedInsertSpace arrays, a first index of 1 is the body box and 2 is the
                 ' tail box. The second index is the section number minus one.
                 HexDataChar_KeyUp(Sec23Context, e.KeyCode, e.KeyValue, TextNowPositionC(22), HexDataCharCountC(22), blnInsertModeC(22), blnNeedInsertSpaceBehind(1, 22), blnNeedInsertSpaceBefore(1, 22), blnInsertNum)
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle = True Then
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle = True Then
                     HexData_CharScanToRight(Sec23Context)
                 End If
             End If
@@ -75,7 +75,7 @@ Partial Public Class frmMultiSection
                     blnCUBCtrlV(22) = False
                 Else
                     HexDataChar_KeyUp(Sec23Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(22), HexDataCharCountC_U(22), blnInsertModeC_U(22), blnNeedInsertSpaceBehind_U(1, 22), blnNeedInsertSpaceBefore_U(1, 22), blnInsertNum)
-                    If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle = True Then
+                    If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle = True Then
                         HexData_CharScanToRight(Sec23Context)
                     End If
                 End If
@@ -455,7 +455,7 @@ Partial Public Class frmMultiSection
                 Case 4
                     SerialPort1.Parity = IO.Ports.Parity.Space
             End Select
-            Select Case RSettings.cmbDataBitsSeletedIndex
+            Select Case RSettings.cmbDataBitsSelectedIndex
                 Case 0
                     SerialPort1.DataBits = 8
                 Case 1

@@ -93,7 +93,7 @@ Partial Public Class frmMultiSection
             Else
                 HexDataChar_KeyUp(Sec2Context, e.KeyCode, e.KeyValue, TextNowPositionC(1), HexDataCharCountC(1), blnInsertModeC(1), blnNeedInsertSpaceBehind(1, 1), blnNeedInsertSpaceBefore(1, 1), blnInsertNum)
                 ' The scan runs only when both conditions hold. And evaluates both sides.
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then HexData_CharScanToRight(Sec2Context)
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then HexData_CharScanToRight(Sec2Context)
             End If
         ElseIf rbSend_U.Checked Then
             If blnCUBCtrlV(1) Then
@@ -101,7 +101,7 @@ Partial Public Class frmMultiSection
                 blnCUBCtrlV(1) = False
             Else
                 HexDataChar_KeyUp(Sec2Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(1), HexDataCharCountC_U(1), blnInsertModeC_U(1), blnNeedInsertSpaceBehind_U(1, 1), blnNeedInsertSpaceBefore_U(1, 1), blnInsertNum)
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then HexData_CharScanToRight(Sec2Context)
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then HexData_CharScanToRight(Sec2Context)
             End If
         ElseIf rbSend_A.Checked Then
             If blnCACtrlV(1) Then
@@ -265,7 +265,7 @@ Partial Public Class frmMultiSection
                 blnCUBCtrlV(2) = False
             Else
                 HexDataChar_KeyUp(Sec3Context, e.KeyCode, e.KeyValue, TextNowPositionC(2), HexDataCharCountC(2), blnInsertModeC(2), blnNeedInsertSpaceBehind(1, 2), blnNeedInsertSpaceBefore(1, 2), blnInsertNum)
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then HexData_CharScanToRight(Sec3Context)
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then HexData_CharScanToRight(Sec3Context)
             End If
         ElseIf rbSend_U.Checked Then
             If blnCUBCtrlV(2) Then
@@ -273,7 +273,7 @@ Partial Public Class frmMultiSection
                 blnCUBCtrlV(2) = False
             Else
                 HexDataChar_KeyUp(Sec3Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(2), HexDataCharCountC_U(2), blnInsertModeC_U(2), blnNeedInsertSpaceBehind_U(1, 2), blnNeedInsertSpaceBefore_U(1, 2), blnInsertNum)
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then HexData_CharScanToRight(Sec3Context)
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then HexData_CharScanToRight(Sec3Context)
             End If
         ElseIf rbSend_A.Checked Then
             If blnCACtrlV(2) Then

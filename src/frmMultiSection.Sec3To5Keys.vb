@@ -173,7 +173,7 @@ Partial Public Class frmMultiSection
                 HexDataChar_KeyUp(Sec4Context, e.KeyCode, e.KeyValue, TextNowPositionC(3), HexDataCharCountC(3), blnInsertModeC(3), blnNeedInsertSpaceBehind(1, 3), blnNeedInsertSpaceBefore(1, 3), blnInsertNum)
                 ' Only the content boxes rescan to the right. This runs after HexDataChar_KeyUp,
                 ' so it sees the updated text.
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle = True Then
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle = True Then
 
                     HexData_CharScanToRight(Sec4Context)
                 End If
@@ -185,7 +185,7 @@ Partial Public Class frmMultiSection
                     blnCUBCtrlV(3) = False
                 Else
                     HexDataChar_KeyUp(Sec4Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(3), HexDataCharCountC_U(3), blnInsertModeC_U(3), blnNeedInsertSpaceBehind_U(1, 3), blnNeedInsertSpaceBefore_U(1, 3), blnInsertNum)
-                    If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle = True Then
+                    If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle = True Then
 
                         HexData_CharScanToRight(Sec4Context)
                     End If
@@ -424,7 +424,7 @@ Partial Public Class frmMultiSection
                 blnCUBCtrlV(4) = False
             Else
                 HexDataChar_KeyUp(Sec5Context, e.KeyCode, e.KeyValue, TextNowPositionC(4), HexDataCharCountC(4), blnInsertModeC(4), blnNeedInsertSpaceBehind(1, 4), blnNeedInsertSpaceBefore(1, 4), blnInsertNum)
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle = True Then
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle = True Then
 
                     HexData_CharScanToRight(Sec5Context)
                 End If
@@ -436,7 +436,7 @@ Partial Public Class frmMultiSection
                     blnCUBCtrlV(4) = False
                 Else
                     HexDataChar_KeyUp(Sec5Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(4), HexDataCharCountC_U(4), blnInsertModeC_U(4), blnNeedInsertSpaceBehind_U(1, 4), blnNeedInsertSpaceBefore_U(1, 4), blnInsertNum)
-                    If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle = True Then
+                    If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle = True Then
 
                         HexData_CharScanToRight(Sec5Context)
                     End If

@@ -196,7 +196,7 @@ Partial Public Class frmMultiSection
                 HexDataChar_KeyUp(Sec6Context, e.KeyCode, e.KeyValue, Me.TextNowPositionC(5), Me.HexDataCharCountC(5), Me.blnInsertModeC(5), Me.blnNeedInsertSpaceBehind(1, 5), Me.blnNeedInsertSpaceBefore(1, 5), Me.blnInsertNum)
                 ' The right-hand scan runs only after HexDataChar_KeyUp has updated the text, and
                 ' only when the nKeyDown state meets both conditions.
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then
                     HexData_CharScanToRight(Sec6Context)
                 End If
 
@@ -208,7 +208,7 @@ Partial Public Class frmMultiSection
             Else
                 '算法如下：从text 光标所在位置开始往右逐个删除，直到删除量达到要求数量
                 HexDataChar_KeyUp(Sec6Context, e.KeyCode, e.KeyValue, Me.TextNowPositionC_U(5), Me.HexDataCharCountC_U(5), Me.blnInsertModeC_U(5), Me.blnNeedInsertSpaceBehind_U(1, 5), Me.blnNeedInsertSpaceBefore_U(1, 5), Me.blnInsertNum)
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then
                     HexData_CharScanToRight(Sec6Context)
                 End If
 

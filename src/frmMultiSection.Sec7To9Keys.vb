@@ -23,7 +23,7 @@ Partial Public Class frmMultiSection
 
                 ' This is checked only after HexDataChar_KeyUp has updated the field, so the
                 ' rightward scan sees the edited text.
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then
                     HexData_CharScanToRight(Sec7Context)
                 End If
             End If
@@ -38,7 +38,7 @@ Partial Public Class frmMultiSection
 
                     HexDataChar_KeyUp(Sec7Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(6), HexDataCharCountC_U(6), blnInsertModeC_U(6), blnNeedInsertSpaceBehind_U(1, 6), blnNeedInsertSpaceBefore_U(1, 6), blnInsertNum)
 
-                    If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then
+                    If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then
                         HexData_CharScanToRight(Sec7Context)
                     End If
                 End If
@@ -303,7 +303,7 @@ Partial Public Class frmMultiSection
 
                 HexDataChar_KeyUp(Sec8Context, e.KeyCode, e.KeyValue, TextNowPositionC(7), HexDataCharCountC(7), blnInsertModeC(7), blnNeedInsertSpaceBehind(1, 7), blnNeedInsertSpaceBefore(1, 7), blnInsertNum)
 
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then
                     HexData_CharScanToRight(Sec8Context)
                 End If
             End If
@@ -318,7 +318,7 @@ Partial Public Class frmMultiSection
 
                     HexDataChar_KeyUp(Sec8Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(7), HexDataCharCountC_U(7), blnInsertModeC_U(7), blnNeedInsertSpaceBehind_U(1, 7), blnNeedInsertSpaceBefore_U(1, 7), blnInsertNum)
 
-                    If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then
+                    If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then
                         HexData_CharScanToRight(Sec8Context)
                     End If
                 End If

@@ -68,7 +68,7 @@ Partial Public Class frmMultiSection
                 HexDataChar_KeyUp(Sec9Context, e.KeyCode, e.KeyValue, TextNowPositionC(8), HexDataCharCountC(8), blnInsertModeC(8), blnNeedInsertSpaceBehind(1, 8), blnNeedInsertSpaceBefore(1, 8), blnInsertNum)
                 ' Only content fields run this extra step. `And` evaluates both operands every
                 ' time.
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then HexData_CharScanToRight(Sec9Context)
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then HexData_CharScanToRight(Sec9Context)
             End If
         ElseIf rbSend_U.Checked Then
             If blnCUBCtrlV(8) Then
@@ -76,7 +76,7 @@ Partial Public Class frmMultiSection
                 blnCUBCtrlV(8) = False
             Else
                 HexDataChar_KeyUp(Sec9Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(8), HexDataCharCountC_U(8), blnInsertModeC_U(8), blnNeedInsertSpaceBehind_U(1, 8), blnNeedInsertSpaceBefore_U(1, 8), blnInsertNum)
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then HexData_CharScanToRight(Sec9Context)
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then HexData_CharScanToRight(Sec9Context)
             End If
         ElseIf rbSend_A.Checked Then
             If blnCACtrlV(8) Then
@@ -244,7 +244,7 @@ Partial Public Class frmMultiSection
                 blnCUBCtrlV(9) = False
             Else
                 HexDataChar_KeyUp(Sec10Context, e.KeyCode, e.KeyValue, TextNowPositionC(9), HexDataCharCountC(9), blnInsertModeC(9), blnNeedInsertSpaceBehind(1, 9), blnNeedInsertSpaceBefore(1, 9), blnInsertNum)
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then HexData_CharScanToRight(Sec10Context)
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then HexData_CharScanToRight(Sec10Context)
             End If
         ElseIf rbSend_U.Checked Then
             If blnCUBCtrlV(9) Then
@@ -252,7 +252,7 @@ Partial Public Class frmMultiSection
                 blnCUBCtrlV(9) = False
             Else
                 HexDataChar_KeyUp(Sec10Context, e.KeyCode, e.KeyValue, TextNowPositionC_U(9), HexDataCharCountC_U(9), blnInsertModeC_U(9), blnNeedInsertSpaceBehind_U(1, 9), blnNeedInsertSpaceBefore_U(1, 9), blnInsertNum)
-                If nKeyDown.iKeyDown >= 2 And nKeyDown.bMbeKeyMiddle Then HexData_CharScanToRight(Sec10Context)
+                If nKeyDown.iKeyDown >= 2 And nKeyDown.bKeyInMiddle Then HexData_CharScanToRight(Sec10Context)
             End If
         ElseIf rbSend_A.Checked Then
             If blnCACtrlV(9) Then

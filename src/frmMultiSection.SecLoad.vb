@@ -103,7 +103,7 @@ Partial Public Class frmMultiSection
             RSettings.cmbComnSelectedIndex = My.Settings.cmbCOMnSelectedIndex
             RSettings.cmbBaudSelectedIndex = My.Settings.cmbBaudSelectedIndex
             RSettings.cmbParitySelectedIndex = My.Settings.cmbParitySelectedIndex
-            RSettings.cmbDataBitsSeletedIndex = My.Settings.cmbDataBitsSelectedIndex
+            RSettings.cmbDataBitsSelectedIndex = My.Settings.cmbDataBitsSelectedIndex
             RSettings.cmbStopBitsSelectedIndex = My.Settings.cmbStopBitsSelectedIndex
             RSettings.cmbHandShakingSelectedIndex = My.Settings.cmbHandShakingSelectedIndex
             RSettings.blnAutoLoad = True
@@ -113,7 +113,7 @@ Partial Public Class frmMultiSection
             RSettings.cmbComnSelectedIndex = 0
             RSettings.cmbBaudSelectedIndex = 0
             RSettings.cmbParitySelectedIndex = 0
-            RSettings.cmbDataBitsSeletedIndex = 0
+            RSettings.cmbDataBitsSelectedIndex = 0
             RSettings.cmbStopBitsSelectedIndex = 0
             RSettings.cmbHandShakingSelectedIndex = 0
             RSettings.blnAutoLoad = False

@@ -28,7 +28,7 @@ Partial Class frmSelect
         Me.rbJapanese = New System.Windows.Forms.RadioButton()
         Me.rbKorean = New System.Windows.Forms.RadioButton()
         Me.rbSimplified = New System.Windows.Forms.RadioButton()
-        Me.rdTraditional = New System.Windows.Forms.RadioButton()
+        Me.rbTraditional = New System.Windows.Forms.RadioButton()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.GroupBox1.SuspendLayout()
         Me.SuspendLayout()
@@ -40,7 +40,7 @@ Partial Class frmSelect
         Me.GroupBox1.Controls.Add(Me.rbJapanese)
         Me.GroupBox1.Controls.Add(Me.rbKorean)
         Me.GroupBox1.Controls.Add(Me.rbSimplified)
-        Me.GroupBox1.Controls.Add(Me.rdTraditional)
+        Me.GroupBox1.Controls.Add(Me.rbTraditional)
         Me.GroupBox1.Location = New System.Drawing.Point(12, 12)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(268, 185)
@@ -100,17 +100,17 @@ Partial Class frmSelect
         Me.rbSimplified.Text = "Simplified"
         Me.rbSimplified.UseVisualStyleBackColor = True
         '
-        'rdTraditional
+        'rbTraditional
         '
-        Me.rdTraditional.AutoSize = True
-        Me.rdTraditional.Checked = True
-        Me.rdTraditional.Location = New System.Drawing.Point(30, 32)
-        Me.rdTraditional.Name = "rdTraditional"
-        Me.rdTraditional.Size = New System.Drawing.Size(74, 16)
-        Me.rdTraditional.TabIndex = 0
-        Me.rdTraditional.TabStop = True
-        Me.rdTraditional.Text = "Traditional"
-        Me.rdTraditional.UseVisualStyleBackColor = True
+        Me.rbTraditional.AutoSize = True
+        Me.rbTraditional.Checked = True
+        Me.rbTraditional.Location = New System.Drawing.Point(30, 32)
+        Me.rbTraditional.Name = "rbTraditional"
+        Me.rbTraditional.Size = New System.Drawing.Size(74, 16)
+        Me.rbTraditional.TabIndex = 0
+        Me.rbTraditional.TabStop = True
+        Me.rbTraditional.Text = "Traditional"
+        Me.rbTraditional.UseVisualStyleBackColor = True
         '
         'Button1
         '
@@ -138,7 +138,7 @@ Partial Class frmSelect
     End Sub
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents rbSimplified As System.Windows.Forms.RadioButton
-    Friend WithEvents rdTraditional As System.Windows.Forms.RadioButton
+    Friend WithEvents rbTraditional As System.Windows.Forms.RadioButton
     Friend WithEvents rbJapanese As System.Windows.Forms.RadioButton
     Friend WithEvents rbKorean As System.Windows.Forms.RadioButton
     Friend WithEvents Button1 As System.Windows.Forms.Button

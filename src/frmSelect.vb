@@ -1,6 +1,6 @@
 Public Class frmSelect
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        If rdTraditional.Checked = True Then
+        If rbTraditional.Checked = True Then
             USelection.rbSelect = "T"
         ElseIf rbSimplified.Checked = True Then
             USelection.rbSelect = "S"
@@ -10,14 +10,14 @@ Public Class frmSelect
             USelection.rbSelect = "J"
         ElseIf rbUniversal.Checked Then
             USelection.rbSelect = "V"
-            iUniversal_US.bj = iEncodingCode.GetEncodingCode(cmbUniversal_U.SelectedIndex)
+            iUniversal_US.iCodePage = iEncodingCode.GetEncodingCode(cmbUniversal_U.SelectedIndex)
         End If
         ' The values already stored in USelection and iUniversal_US stay after the dialog closes.
         Me.Close()
     End Sub
 
     Private Sub cmbUniversal_U_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbUniversal_U.SelectedIndexChanged
-        iUniversal_US.bj = iEncodingCode.GetEncodingCode(cmbUniversal_U.SelectedIndex)
+        iUniversal_US.iCodePage = iEncodingCode.GetEncodingCode(cmbUniversal_U.SelectedIndex)
     End Sub
 
     Private Sub frmSelect_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -16,7 +16,7 @@ Public Class frmSetting
         cmbCOMn.SelectedIndex = RSettings.cmbComnSelectedIndex
         cmbBaud.SelectedIndex = RSettings.cmbBaudSelectedIndex
         cmbParity.SelectedIndex = RSettings.cmbParitySelectedIndex
-        cmbDataBits.SelectedIndex = RSettings.cmbDataBitsSeletedIndex
+        cmbDataBits.SelectedIndex = RSettings.cmbDataBitsSelectedIndex
         cmbStopBits.SelectedIndex = RSettings.cmbStopBitsSelectedIndex
         cmbHandShaking.SelectedIndex = RSettings.cmbHandShakingSelectedIndex
         txtDefineSelf.Text = CStr(RSettings.intDefineSelf)
@@ -27,7 +27,7 @@ Public Class frmSetting
         RSettings.cmbComnSelectedIndex = cmbCOMn.SelectedIndex
         RSettings.cmbBaudSelectedIndex = cmbBaud.SelectedIndex
         RSettings.cmbParitySelectedIndex = cmbParity.SelectedIndex
-        RSettings.cmbDataBitsSeletedIndex = cmbDataBits.SelectedIndex
+        RSettings.cmbDataBitsSelectedIndex = cmbDataBits.SelectedIndex
         RSettings.cmbStopBitsSelectedIndex = cmbStopBits.SelectedIndex
         RSettings.cmbHandShakingSelectedIndex = cmbHandShaking.SelectedIndex
         RSettings.intDefineSelf = CInt(Val(txtDefineSelf.Text))

@@ -9,7 +9,7 @@ Public Class frmSetting2
         cmbCOMn.SelectedIndex = RSettings.cmbComnSelectedIndex2
         cmbBaud.SelectedIndex = RSettings.cmbBaudSelectedIndex2
         cmbParity.SelectedIndex = RSettings.cmbParitySelectedIndex2
-        cmbDataBits.SelectedIndex = RSettings.cmbDataBitsSeletedIndex2
+        cmbDataBits.SelectedIndex = RSettings.cmbDataBitsSelectedIndex2
         cmbStopBits.SelectedIndex = RSettings.cmbStopBitsSelectedIndex2
         cmbHandShaking.SelectedIndex = RSettings.cmbHandShakingSelectedIndex2
         txtDefineSelf.Text = CStr(RSettings.intDefineSelf2)
@@ -21,7 +21,7 @@ Public Class frmSetting2
         RSettings.cmbComnSelectedIndex2 = cmbCOMn.SelectedIndex
         RSettings.cmbBaudSelectedIndex2 = cmbBaud.SelectedIndex
         RSettings.cmbParitySelectedIndex2 = cmbParity.SelectedIndex
-        RSettings.cmbDataBitsSeletedIndex2 = cmbDataBits.SelectedIndex
+        RSettings.cmbDataBitsSelectedIndex2 = cmbDataBits.SelectedIndex
         RSettings.cmbStopBitsSelectedIndex2 = cmbStopBits.SelectedIndex
         RSettings.cmbHandShakingSelectedIndex2 = cmbHandShaking.SelectedIndex
         RSettings.intDefineSelf2 = CInt(Val(txtDefineSelf.Text))

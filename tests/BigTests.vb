@@ -58,7 +58,7 @@ Public Class BigTests
         big.rtxSend.Text = "A4 A4 A4 E5"
         WhenShown(Function(f) TypeOf f Is frmSelect, Sub(f)
                                                          Dim pick = CType(f, frmSelect)
-                                                         pick.rdTraditional.Checked = True
+                                                         pick.rbTraditional.Checked = True
                                                          pick.Button1.PerformClick()
                                                      End Sub)
         big.rbSend_U.Checked = True
@@ -201,7 +201,7 @@ Public Class BigTests
         ShowUnicode(Function(pick) pick.rbSimplified)
         big.rbReceive_T.Checked = True
         Assert.Equal("中國", big.txtReceive.Text)
-        ShowUnicode(Function(pick) pick.rdTraditional)
+        ShowUnicode(Function(pick) pick.rbTraditional)
         big.rbReceive_S.Checked = True
         Assert.Equal("中国", big.txtReceive.Text)
     End Sub

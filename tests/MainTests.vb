@@ -119,7 +119,7 @@ Public Class MainTests
         Assert.Equal("Hi", main.Sec1Context.Text)
 
         WhenShown(Function(f) TypeOf f Is frmSelect, Sub(f)
-                                                         CType(f, frmSelect).rdTraditional.Checked = True
+                                                         CType(f, frmSelect).rbTraditional.Checked = True
                                                          CType(f, frmSelect).Button1.PerformClick()
                                                      End Sub)
         main.rbSend_U.Checked = True

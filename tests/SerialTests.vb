@@ -35,7 +35,7 @@ Public Class SerialTests
         main.Show()
         RSettings.cmbBaudSelectedIndex = 11
         RSettings.cmbParitySelectedIndex = 1
-        RSettings.cmbDataBitsSeletedIndex = 1
+        RSettings.cmbDataBitsSelectedIndex = 1
         RSettings.cmbStopBitsSelectedIndex = 2
         RSettings.cmbHandShakingSelectedIndex = 1
         main.btnOpen.PerformClick()

@@ -119,6 +119,6 @@ Friend Module UI
         IO.File.Delete(IO.Path.Combine(Application.StartupPath, "MainContext.xtx"))
         RSettings = New privateModule.RSSettings
         Heads = New privateModule.HeadASettings
-        pReceive = New PrivateM_Module.ReceiveMemory
+        pReceive = New ReceiveModule.ReceiveMemory
     End Sub
 End Module

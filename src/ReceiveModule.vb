@@ -2,7 +2,7 @@
 ''' Memory shared by the main window and its Data Receive window: the bytes received so far and
 ''' the display mode they were last shown in.
 ''' </summary>
-Module PrivateM_Module
+Module ReceiveModule
     Public pReceive As New ReceiveMemory
     Public Class ReceiveMemory
         Public RbData() As Byte
