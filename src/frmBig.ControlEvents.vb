@@ -69,7 +69,7 @@ Partial Public Class frmBig
         My.Settings.Save()
     End Sub
 
-    Private Sub chkAutoLoad_CheckedChanged(sender As Object, e As EventArgs) _
+    Private Sub chkAutoLoadMain_CheckedChanged(sender As Object, e As EventArgs) _
             Handles chkAutoLoadMain.CheckedChanged
         blnAutoLoadMain = chkAutoLoadMain.Checked
     End Sub

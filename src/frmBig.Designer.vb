@@ -71,7 +71,6 @@ Partial Class frmBig
     Private HexDataCharCount, HexDataCharCount_U, TextNowPosition, TextNowPosition_U, deleteCount, deleteCount_U As Integer
     Private blnHasNeedAppendSpace, blnHasNeedAppendSpace_U, blnInsertMode, blnInsertMode_U, blnASCIIInsert, blnACtrlV As Boolean
     Private NormalBackColor As System.Drawing.Color
-    Private Send_S, Receive_S As Integer
     Private rBufferDByte() As Byte 'The Length Of Buffer to Receive
     Private bWantTransfA() As Byte 'Which Data for ASCII
     Private bData(), bData_V(), bData_VR() As Byte 'Transfor Data To Byte
@@ -81,13 +80,11 @@ Partial Class frmBig
     Private bData_Buffer() As Byte
     Private PriviouslyLastRBytes() As Byte
     Private PriviouslyLastRByte As Byte
-    Private frmReceive As System.Windows.Forms.Form
     Private blnCtrl, blnBUCtrlV As Boolean
     Private OldMode, OldMode_R As Integer
     Private blnAutoLoadMain As Boolean
     Private hSS, hSL As Integer
     Private AppendThread As System.Threading.Thread
     Private previouslyLastRBytes() As Byte
-    Private previouslyLastRByte As Byte
 #End Region
 End Class

@@ -392,8 +392,8 @@ Partial Public Class frmBig
             rBufferDByte = Buffer    'In Rx_trigger event
             Dim J() As Byte
             Dim k As Integer = 0
-            Dim bBuffer As Boolean = False
-            Dim bBuffer__ As Boolean = False
+            Dim blnMerged As Boolean = False
+            Dim blnJoined As Boolean = False
             'when the first char is Invalid.Only deal with Byte().
             If rbReceive_U.Checked = True Or rbReceive_T.Checked = True Or rbReceive_S.Checked = True Or rbReceive_V.Checked = True And (iUniversal_R = 932 Or iUniversal_R = 949) Then
                 If rBufferDByte IsNot Nothing And rBufferDByte.Length > 2 Then
@@ -443,7 +443,7 @@ Partial Public Class frmBig
                             rBufferDByte = J
                             ' Setting this skips the header check below and shows the "Constant!"
                             ' box instead.
-                            bBuffer__ = True
+                            blnJoined = True
                         End If
                     Else
                         'the last char is privious char,then we need Insert by Force!
@@ -474,8 +474,8 @@ Partial Public Class frmBig
                                     Next ' For J_ = bData_R.Length + PriviouslyLastRBytes.Length - 1 To bData_R.Length + PriviouslyLastRBytes.Length + rBufferDByte.Length - 1 Step 1
                                     ' The block is already merged into bData_R, so the append
                                     ' below must be skipped.
-                                    bBuffer = True
-                                    bBuffer__ = True
+                                    blnMerged = True
+                                    blnJoined = True
 
                                 End If ' If k <> 0 Then
                             End If ' If isUTF8_32(bData_R, rBufferDByte,k) Then
@@ -492,7 +492,7 @@ Partial Public Class frmBig
             ' whole.
             Dim blnBackTail As Boolean = False
             If rBufferDByte IsNot Nothing Then
-                If bBuffer__ = False Then
+                If blnJoined = False Then
                     ' With the box checked, the header is only compared and a mismatch is
                     ' reported, and the block is still stored with its header. Unchecked, a
                     ' matching header is stripped silently.
@@ -547,7 +547,7 @@ Partial Public Class frmBig
 
             ' Received blocks accumulate in bData_R, and every display mode below re-renders the
             ' full history, so the cost grows with all data received so far.
-            If rBufferDByte IsNot Nothing And bBuffer = False Then
+            If rBufferDByte IsNot Nothing And blnMerged = False Then
                 BinAMakeMemAppend(rBufferDByte, bData_R)
 
             End If
