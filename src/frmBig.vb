@@ -567,12 +567,12 @@ Partial Public Class frmBig
 
                 Select Case USelection.rbSelect
                     Case "T"
-                        Dim S_tring As String = CBinA2TStr(bData_R)
-                        MakeUMem(S_tring, bData_R)
+                        Dim strDecoded As String = CBinA2TStr(bData_R)
+                        MakeUMem(strDecoded, bData_R)
                         txtReceive.Text = CBinA2BinShowStr(bData_R)
                     Case "S"
-                        Dim S_tring As String = CBinA2SStr(bData_R)
-                        MakeUMem(S_tring, bData_R)
+                        Dim strDecoded As String = CBinA2SStr(bData_R)
+                        MakeUMem(strDecoded, bData_R)
                         txtReceive.Text = CBinA2BinShowStr(bData_R)
                     Case "K"
                         ' The bytes are decoded with code page 949 and re-encoded as UTF-8 for the
