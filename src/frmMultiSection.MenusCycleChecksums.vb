@@ -51,7 +51,7 @@ Partial Public Class frmMultiSection
         AboutBox1.ShowDialog()
     End Sub
 
-    Private Sub btnCyecle_Click(sender As Object, e As EventArgs) Handles btnCycle.Click
+    Private Sub btnCycle_Click(sender As Object, e As EventArgs) Handles btnCycle.Click
         ' Cyclic sending starts only while the port is open. Stop before Start restarts the
         ' interval count, so a second click does not send early.
         If SerialPort1.IsOpen Then
